@@ -6,12 +6,12 @@ Imports System.Net
 Imports System.Web.UI.WebControls
 Imports System.Web.Script.Services
 Imports System.Web.Services
-Imports Cylaza.Sysatro.CAS.SqlDataLayer
+Imports Cylaza.Mediware.CAS.SqlDataLayer
 Imports System.Text
 Imports System.Collections.Generic
 Imports System.Collections
-Imports Cylaza.Sysatro.CAS.Domain
-Imports Cylaza.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
 Imports System.Configuration
 
 Partial Public Class Registration

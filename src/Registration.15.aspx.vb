@@ -11,8 +11,8 @@ Imports System.Web.Script.Services
 Imports System.Web
 Imports System.Web.Services
 Imports System.Configuration
-Imports Cylaza.Sysatro.CAS.Core
-Imports Cylaza.Sysatro.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
+Imports Cylaza.Mediware.CAS.Domain
 
 
 Partial Class Registration

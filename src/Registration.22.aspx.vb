@@ -2,23 +2,23 @@ Imports System.IO
 Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
-Imports Cylaza.Sysatro.CAS
-Imports Cylaza.Sysatro.CAS.Domain
-Imports Cylaza.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
 Imports System.Data
 Imports System.Text
 Imports System.Web.Services
 Imports System.Web.UI.HtmlControls
-Imports Cylaza.Sysatro.CAS.SqlDataLayer
+Imports Cylaza.Mediware.CAS.SqlDataLayer
 
 Partial Class Registration
     Inherits System.Web.UI.Page
 
     Private Function SavePatient() As Boolean
         Try
-            Dim objPatientBll As New Cylaza.Sysatro.CAS.Domain.PatientBLL
-            Dim ObjPatientDTO As New Cylaza.Sysatro.CAS.Core.PatientDto
-            Dim ObjReceiptDTO As New Cylaza.Sysatro.CAS.Core.ReceiptDTO
+            Dim objPatientBll As New Cylaza.Mediware.CAS.Domain.PatientBLL
+            Dim ObjPatientDTO As New Cylaza.Mediware.CAS.Core.PatientDto
+            Dim ObjReceiptDTO As New Cylaza.Mediware.CAS.Core.ReceiptDTO
             Dim ohgen As New GenFunction
             Dim dtpatco As DataTable
             Dim dtvisit As New DataTable
@@ -204,10 +204,10 @@ Partial Class Registration
         Return True
     End Function
     Private Sub LoadRights()
-        Dim objmenuBll As New Cylaza.Sysatro.CAS.Domain.MenuBLL
+        Dim objmenuBll As New Cylaza.Mediware.CAS.Domain.MenuBLL
         Dim dt As New DataTable
-        Dim objUserRightsDto As Cylaza.Sysatro.CAS.Core.UserRightsDto
-        Dim objUserProfileDAL As Cylaza.Sysatro.CAS.SqlDataLayer.UserProfileDAL
+        Dim objUserRightsDto As Cylaza.Mediware.CAS.Core.UserRightsDto
+        Dim objUserProfileDAL As Cylaza.Mediware.CAS.SqlDataLayer.UserProfileDAL
         Dim Node As TreeNode
         Dim str As New StringBuilder()
         Dim outstr As String = ""
@@ -239,8 +239,8 @@ Partial Class Registration
             Next
         End If
 
-        objUserRightsDto = New Cylaza.Sysatro.CAS.Core.UserRightsDto()
-        objUserProfileDAL = New Cylaza.Sysatro.CAS.SqlDataLayer.UserProfileDAL()
+        objUserRightsDto = New Cylaza.Mediware.CAS.Core.UserRightsDto()
+        objUserProfileDAL = New Cylaza.Mediware.CAS.SqlDataLayer.UserProfileDAL()
         If hfmenu.Value = "R" Then
             objUserRightsDto = objUserProfileDAL.GetUserRightsByUniqueid(Session("UserCode"), "OP", "REGISTRATION", Session("HoCode"))
         Else
@@ -296,23 +296,23 @@ Partial Class Registration
     End Sub
     Private Sub EditDelRights()
 
-        Dim objmenuBll As New Cylaza.Sysatro.CAS.Domain.MenuBLL
+        Dim objmenuBll As New Cylaza.Mediware.CAS.Domain.MenuBLL
         Dim dt As New DataTable
-        Dim objUserRightsDto As Cylaza.Sysatro.CAS.Core.UserRightsDto
-        Dim objUserProfileDAL As Cylaza.Sysatro.CAS.SqlDataLayer.UserProfileDAL
+        Dim objUserRightsDto As Cylaza.Mediware.CAS.Core.UserRightsDto
+        Dim objUserProfileDAL As Cylaza.Mediware.CAS.SqlDataLayer.UserProfileDAL
         Dim Node As TreeNode
         Dim str As New StringBuilder()
         Dim outstr As String = ""
 
-        objUserRightsDto = New Cylaza.Sysatro.CAS.Core.UserRightsDto()
-        objUserProfileDAL = New Cylaza.Sysatro.CAS.SqlDataLayer.UserProfileDAL()
+        objUserRightsDto = New Cylaza.Mediware.CAS.Core.UserRightsDto()
+        objUserProfileDAL = New Cylaza.Mediware.CAS.SqlDataLayer.UserProfileDAL()
         objUserRightsDto = objUserProfileDAL.GetUserRightsByUniqueid(Session("UserCode"), "OP", "REGISTRATION", Session("HoCode"))
 
 
     End Sub
     Private Sub EditconstnRights()
 
-        Dim objmenuBll As New Cylaza.Sysatro.CAS.Domain.MenuBLL
+        Dim objmenuBll As New Cylaza.Mediware.CAS.Domain.MenuBLL
         Dim dt As New DataTable
         Dim Node As TreeNode
         Dim str As New StringBuilder()
@@ -336,7 +336,7 @@ Partial Class Registration
     Private Sub FillRepeater(Optional ByVal ReqNo As String = "")
         Try
 
-            Dim objProcbll As New Cylaza.Sysatro.CAS.Domain.IPProcRequestBLL
+            Dim objProcbll As New Cylaza.Mediware.CAS.Domain.IPProcRequestBLL
             Dim dt As New DataTable
             dt.Columns.Add("Slno")
             dt.Columns.Add("Department")
@@ -396,7 +396,7 @@ Partial Class Registration
     End Sub
     Private Sub FillRepeaterProc(Optional ByVal ReqNo As String = "")
         Try
-            Dim objProcbll As New Cylaza.Sysatro.CAS.Domain.IPProcRequestBLL
+            Dim objProcbll As New Cylaza.Mediware.CAS.Domain.IPProcRequestBLL
             Dim dt As New DataTable
             dt.Columns.Add("Slno")
             dt.Columns.Add("Procedure")

@@ -178,7 +178,7 @@ Partial Class Registration
                     _receiptDTO.Sc_Code = receiptds.Rows(0)("SC_CODE").ToString().Trim
                     ' IIf evaluates both arguments; a null scheme name is shown as an empty
                     ' string.
-                    txtScheme.Value = IIf(IsDBNull(receiptds(0)("SCHEMENAME")) = True, "", receiptds(0)("SCHEMENAME"))
+                    txtScheme.Value = IIf(IsDBNull(receiptds.Rows(0)("SCHEMENAME")) = True, "", receiptds.Rows(0)("SCHEMENAME"))
                     hidSchemeCode.Value = receiptds.Rows(0)("SC_CODE").ToString().Trim
 
                     _visitDto.VisitNo = receiptds.Rows(0)("VS_NO").ToString().Trim
@@ -296,7 +296,7 @@ Partial Class Registration
                     _receiptDTO.Rpc_CanRemark = receiptds.Rows(0)("RPC_CANREMARKS").ToString().Trim
                     _receiptDTO.Sc_Code = receiptds.Rows(0)("SC_CODE").ToString().Trim
                     hidSchemeCode.Value = receiptds.Rows(0)("SC_CODE").ToString().Trim
-                    txtScheme.Value = IIf(IsDBNull(receiptds(0)("SCHEMENAME")) = True, "", receiptds(0)("SCHEMENAME"))
+                    txtScheme.Value = IIf(IsDBNull(receiptds.Rows(0)("SCHEMENAME")) = True, "", receiptds.Rows(0)("SCHEMENAME"))
                     hidSchemeCode.Value = receiptds.Rows(0)("SC_CODE").ToString().Trim
                     _visitDto.VisitNo = receiptds.Rows(0)("VS_NO").ToString().Trim
                     _visitDto.VisitDate = receiptds.Rows(0)("VSD_DATE")

@@ -4,9 +4,9 @@ Imports System.Drawing.Imaging
 Imports System.Web
 Imports System.Web.UI
 Imports System.Web.SessionState
-Imports Cylaza.Sysatro.CAS.SqlDataLayer
-Imports Cylaza.Sysatro.CAS.Domain
-Imports Cylaza.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.SqlDataLayer
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
 
 Partial Public Class Registration
     Inherits System.Web.UI.Page

@@ -7,8 +7,8 @@ Imports System.Web.UI.HtmlControls
 Imports System.Drawing
 Imports Microsoft.VisualBasic
 Imports System.Web.Mail
-Imports CylazaFx40.Sysatro.CAS.Domain
-Imports CylazaFx40.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
 
 Partial Public Class Registration
     Inherits System.Web.UI.Page

@@ -2,7 +2,7 @@ Imports System.Web
 Imports System.Web.UI.WebControls
 Imports System.Web.UI.HtmlControls
 Imports System.Web.UI
-Imports Cylaza.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.Core
 Imports System.Drawing
 Imports System
 Imports System.IO
@@ -27,7 +27,7 @@ Partial Class Registration
             Dim _strLongMessage As String
 
             Dim sFoldername As String = ""
-            Dim _objSettingsBLL As New Cylaza.Sysatro.CAS.Domain.SettingsBLL
+            Dim _objSettingsBLL As New Cylaza.Mediware.CAS.Domain.SettingsBLL
             Dim _hospitalSettingsDto As New HospitalSettingsDto
 
             sFoldername = ConfigurationManager.AppSettings("PatientFileFolder")
@@ -291,7 +291,7 @@ Partial Class Registration
                 Dim dtVisitDate As DateTime
                 _genfun.ConvertToDate(txtRegDate.Value, dtVisitDate, "dd/MM/yyyy")
 
-                Dim _objOpBillBLL As New Cylaza.Sysatro.CAS.Domain.OPBillBLL
+                Dim _objOpBillBLL As New Cylaza.Mediware.CAS.Domain.OPBillBLL
                 _strPatientIntimation = _objOpBillBLL.PatientCreditLimitChecking(txtPatientID.Value, hidCustCode.Value, dtVisitDate, 0, 0)
 
                 If _strPatientIntimation <> "" Then

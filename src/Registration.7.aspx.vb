@@ -2,9 +2,9 @@ Imports System.Web
 Imports System.Web.Services
 Imports System.Web.Script.Services
 Imports System.IO
-Imports Cylaza.Sysatro.CAS.Domain
-Imports Cylaza.Sysatro.CAS.SqlDataLayer
-Imports Cylaza.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.SqlDataLayer
+Imports Cylaza.Mediware.CAS.Core
 Imports System.Data
 Imports System.Web.UI.WebControls
 Imports System.Web.UI.HtmlControls

@@ -32,6 +32,7 @@ Partial Public Class Registration
     ''' </summary>
     Private billDate As Date
     Private decimalCount As Decimal
+    Private bt As String
 
     Dim _Dtprow As DataRow
 

@@ -1,7 +1,7 @@
 Imports System.Web
 Imports System.Web.UI.WebControls
-Imports Cylaza.Sysatro.CAS.Domain
-Imports Cylaza.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
 Imports System.IO
 Imports System.Web.UI
 Imports System.Web.UI.HtmlControls

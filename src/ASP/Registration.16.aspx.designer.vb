@@ -344,7 +344,7 @@ Partial Public Class op_registration_aspx
         Me.UpdatePanel4 = ctrl
         ctrl.ContentTemplate = New System.Web.UI.CompiledTemplateBuilder(New System.Web.UI.BuildTemplateMethod(AddressOf Me.__BuildControl__control280))
         ctrl.ID = "UpdatePanel4"
-        CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("Style", "width: 100%; float: left")
+        If TypeOf CObj(ctrl) Is System.Web.UI.IAttributeAccessor Then CType(CObj(ctrl), System.Web.UI.IAttributeAccessor).SetAttribute("Style", "width: 100%; float: left")
         Me.__BuildControl__control281(ctrl.Triggers)
         Return ctrl
     End Function

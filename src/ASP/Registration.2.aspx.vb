@@ -1,9 +1,9 @@
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports System.Web.UI.HtmlControls
-Imports CylazaFx40.Sysatro.CAS.SqlDataLayer
-Imports CylazaFx40.Sysatro.CAS.Domain
-Imports CylazaFx40.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.SqlDataLayer
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
 
 Namespace ASP
 Partial Public Class op_registration_aspx

@@ -98,7 +98,7 @@ Partial Public Class op_registration_aspx
         CType(ctrl, IAttributeAccessor).SetAttribute("readonly", "readonly")
         CType(ctrl, IAttributeAccessor).SetAttribute("class", "")
         CType(ctrl, IAttributeAccessor).SetAttribute("autocomplete", "off")
-        CType(ctrl, IAttributeAccessor).SetAttribute("style", "width:91%;border:none;text-align:right;font-weight: bold;box-shadow: none;box-shadow: none;")
+        CType(ctrl, IAttributeAccessor).SetAttribute("style", "width:91%;border:none;text-align:right;font-weight: bold;box-shadow: none;")
         result = ctrl
         Return result
     End Function

@@ -1,0 +1,25 @@
+''' <summary>Opening the page over HTTP against the started site.</summary>
+Public Class PageTests
+
+    <Fact>
+    Public Sub SignedInUserGetsTheRegistrationForm()
+        Dim browser = Site.SignedIn()
+        Dim response = browser.Request(Site.Page)
+        Assert.Equal(Net.HttpStatusCode.OK, response.StatusCode)
+        Assert.StartsWith("<!DOCTYPE html>", browser.Html.TrimStart())
+        Assert.Contains("function ShowError(", browser.Html)
+        For Each id In {"txtFirstName", "btnreg", "RptRegistration", "__EVENTVALIDATION"}
+            Assert.Contains("id=""" & id, browser.Html)
+        Next
+        Assert.EndsWith("</html>", browser.Html.TrimEnd())
+    End Sub
+
+    <Fact>
+    Public Sub RequestWithNoSessionIsSentToSignIn()
+        Dim browser As New Site
+        Dim response = browser.Request(Site.Page & "?From=Appointment")
+        Assert.Equal("/SignIn.ashx", response.ResponseUri.AbsolutePath)
+        Assert.Contains("ReturnUrl=" & Web.HttpUtility.UrlEncode(Site.Page & "?From=Appointment"), response.ResponseUri.Query)
+    End Sub
+
+End Class

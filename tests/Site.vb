@@ -8,7 +8,7 @@ Imports System.Web
 ''' back as its script does (__EVENTTARGET with the form's rendered fields).
 ''' </summary>
 Public Class Site
-    Public Const Root As String = "http://127.0.0.1:8080"
+    Public Shared ReadOnly Root As String = If(Environment.GetEnvironmentVariable("SITE_URL"), "http://127.0.0.1:8080")
     Public Const Page As String = "/OP/Registration.aspx"
     Private ReadOnly _cookies As New CookieContainer
     Public Property Html As String = ""

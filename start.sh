@@ -11,8 +11,9 @@ bash db/load.sh
 cp stubs/eligibility-members.csv web/App_Data/
 pkill -f pyftpdlib || true
 pkill -f "socket=tcp:127.0.0.1:9000" || true
+while pgrep -f "socket=tcp:127.0.0.1:9000" > /dev/null; do sleep 0.2; done
 [ -f .run/nginx.pid ] && nginx -s stop -c "$ROOT/.run/nginx.conf" 2>/dev/null || true
-nohup python3 -m pyftpdlib -i 127.0.0.1 -p 2121 -u his -P his -w -d .run/ftp > .run/ftp.log 2>&1 &
+nohup /usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p 2121 -u his -P his -w -d .run/ftp > .run/ftp.log 2>&1 &
 MONO_IOMAP=all MONO_ENV_OPTIONS=--debug nohup fastcgi-mono-server4 /applications=/:"$ROOT/web" /socket=tcp:127.0.0.1:9000 > .run/mono.log 2>&1 &
 sed "s|ROOT|$ROOT|g" deploy/nginx.conf > .run/nginx.conf
 nginx -c "$ROOT/.run/nginx.conf"

@@ -180,8 +180,8 @@ Partial Class Registration
                         imgErrOnline_Ptname.Visible = True
                     Else
                         imgElgOnline_Ptname.Visible = True
-                        lblStatus_Online_Policyno.Text = "Valid Name"
-                        lblStatus_Online_Policyno.CssClass = "Errtxt"
+                        lblStatus_Online_Ptname.Text = "Valid Name"
+                        lblStatus_Online_Ptname.CssClass = "Errtxt"
                     End If
                     ' The returned card number is always compared with txtPolicyNo, even after an
                     ' Emirates ID lookup. An empty policy field then shows "Invalid Policy No".
@@ -203,8 +203,8 @@ Partial Class Registration
                         lblStatus_Online_Dob.CssClass = "Errtxt"
                         imgErrOnline_Dob.Visible = True
                     Else
-                        lblStatus_Online_Policyno.Text = "Valid Date Of Birth"
-                        lblStatus_Online_Policyno.CssClass = "Errtxt"
+                        lblStatus_Online_Dob.Text = "Valid Date Of Birth"
+                        lblStatus_Online_Dob.CssClass = "Errtxt"
                         imgElgOnline_Dob.Visible = True
                     End If
 

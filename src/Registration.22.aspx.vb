@@ -38,6 +38,8 @@ Partial Class Registration
             ObjPatientDTO.PatientType = cmbPatientType.SelectedValue
 
             ObjPatientDTO.PtMiddleName = txtMidname.Value
+            ObjPatientDTO.PtLastName = txtSurname.Value
+            ObjPatientDTO.HospitalCode = hfmhcode.Value
 
             Dim regdate As String = txtRegDate.Value
             Dim pdate As New DateTime()
@@ -190,11 +192,12 @@ Partial Class Registration
             ObjPatientDTO.IssuesDetails = txtIssuedDetails.Value
 
 
-            ObjPatientDTO.DO_CODE = DirectCast(RptRegistration.Items(0).FindControl("hidDoCode"), HtmlInputHidden).Value
+            If RptRegistration.Items.Count > 0 Then ObjPatientDTO.DO_CODE = DirectCast(RptRegistration.Items(0).FindControl("hidDoCode"), HtmlInputHidden).Value
 
             objPatientBll.SavePatientRegistration(ObjPatientDTO)
             objPatientBll.SaveForeigner(ObjPatientDTO)
 
+            hfPatientID.Value = ObjPatientDTO.PtNo
             LoadPatient("")
         Catch ex As Exception
             Dim objgen As New GenFunction

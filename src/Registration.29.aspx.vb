@@ -271,6 +271,7 @@ Partial Public Class Registration
                 If dtSession.Rows.Count > 0 Then
                     CType(.FindControl("txtSession"), HtmlControls.HtmlInputText).Value = dtSession.Rows(0)("CSC_DESC").ToString()
                     CType(.FindControl("hidFootSession"), HtmlControls.HtmlInputHidden).Value = dtSession.Rows(0)("CS_CODE").ToString()
+                    hfSessionCode.Value = dtSession.Rows(0)("CS_CODE").ToString()
                 End If
             End With
 

@@ -198,7 +198,7 @@ Partial Public Class Registration
                     ' Reads dtkRegPatients.Rows(0) without the row check used above.
                     With RptRegistration.Controls(RptRegistration.Controls.Count - 1).Controls(0)
                         CType(.FindControl("txtdepartment"), HtmlInputText).Value = dtkRegPatients.Rows(0)("DPC_DESC").ToString()
-                        CType(.FindControl("hdndpcode"), HtmlInputHidden).Value = dtkRegPatients.Rows(0)("PRC_DTCODE").ToString()
+                        CType(.FindControl("hdndpcode"), HtmlInputHidden).Value = dtkRegPatients.Rows(0)("DP_CODE").ToString()
                         CType(.FindControl("txtDoctor"), HtmlInputText).Value = dtkRegPatients.Rows(0)("DOC_NAME").ToString()
                         CType(.FindControl("txtSession"), HtmlInputText).Value = ""
                         CType(.FindControl("hidFootDoCode"), HtmlInputHidden).Value = dtkRegPatients.Rows(0)("DO_CODE").ToString()
@@ -207,7 +207,7 @@ Partial Public Class Registration
                     ' Every argument is JavaScript-encoded because it sits inside a single-quoted
                     ' literal. The order (name, code, fee, department, department code, number
                     ' start char) must match InsertDoctor on the client.
-                    RunScript("InsertDoctor('" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("DOC_NAME").ToString()) & "','" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("DO_CODE").ToString()) & "','" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("docregfee").ToString()) & "','" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("DPC_DESC").ToString()) & "','" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("PRC_DTCODE").ToString()) & "','" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("DPC_PTNOSTARTCHAR").ToString()) & "')", True)
+                    RunScript("InsertDoctor('" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("DOC_NAME").ToString()) & "','" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("DO_CODE").ToString()) & "','" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("docregfee").ToString()) & "','" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("DPC_DESC").ToString()) & "','" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("DP_CODE").ToString()) & "','" & HttpUtility.JavaScriptStringEncode(dtkRegPatients.Rows(0)("DPC_PTNOSTARTCHAR").ToString()) & "')", True)
                 End If
 
                 ' Charges are fetched after the doctor row is set, and calculate() is queued after

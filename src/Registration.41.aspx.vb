@@ -7,13 +7,22 @@ Partial Class Registration
     ''' <summary>
     ''' Saves the visit of the patient in txtPatientID to each doctor of the doctor repeater, with its token, and the
     ''' receipt with a line per fee (the registration or renewal fee, and each doctor's consultation, advance-booking
-    ''' and special fee with discount and tax). An update first takes the saved receipt's values (SetValues).
+    ''' and special fee with discount and tax), paid from the advances taken in the advance grid, by card (swipe machine, bank) or
+    ''' cheque and cash for the rest; a new registration first saves the patient (SavePatient) unless the visit is refused.
+    ''' In update mode only the patient's edited details are saved.
     ''' </summary>
     Private Function SaveVisit() As Boolean
         Try
             If txtPatientID.Value.Trim() = "" Then
                 _genfun.RunScript(Me, "ShowError('Warning','Please select a patient');", False)
                 Return False
+            End If
+            If hidSearchValues.Value = "update" Then
+                Dim patient As PatientDto = GePatientDtoForUpdation()
+                If patient Is Nothing Then Return False
+                Call New PatientBLL().SavePatientRegistration(patient)
+                _genfun.RunScript(Me, "ShowError('Information','Patient details updated.');", False)
+                Return True
             End If
             Dim doctors As New DataTable
             For Each column As String In {"DoCode", "SessionCode", "Dpcode", "Token", "ConsultFee", "DisAmount", "AdvFee", "SpecialFee", "TaxAmt", "AdvTaxAmt", "SplTaxAmt"}
@@ -26,15 +35,12 @@ Partial Class Registration
                                      field("hidAdvFee"), field("hidSpecialFee"), field("hidTaxamt"), field("hidAdvTaxAmount"), field("hidSplTaxAmount"))
                 End If
             Next
-            If doctors.Rows.Count = 0 Then
+            If doctors.Rows.Count = 0 AndAlso hfmenu.Value <> "R" Then
                 _genfun.RunScript(Me, "ShowError('Warning','Please select a doctor');", False)
                 Return False
             End If
             Dim _visitDto As New VisitDto
             Dim _receiptDTO As New ReceiptDTO
-            If hidSearchValues.Value = "update" Then
-                SetValues(_visitDto, _receiptDTO)
-            End If
             If Not _genfun.ConvertToDate(txtRegDate.Value, billDate, "dd/MM/yyyy") Then
                 billDate = Date.Today
             End If
@@ -47,10 +53,27 @@ Partial Class Registration
             _visitDto.MLC = chkMLCForPatient.Checked
             _visitDto.App_BkSlno = hdnbkslno.Value
             _receiptDTO.Rpc_Cacr = cmbPaymentType.SelectedValue
+            _receiptDTO.Rpc_Ent = If(hfmenu.Value = "R", "N", "V")
             _receiptDTO.Cu_Code = hidCustCode.Value
             _receiptDTO.UserCode = Session("UserCode")
             _receiptDTO.Bl_Code = hfBLCode.Value
-            Dim message As String = New VisitBLL().SaveVisit(_visitDto, _receiptDTO, doctors, Val(txtRegRenewalAmt.Value))
+            _receiptDTO.Rpn_Card = Val(txtcreditPOP.Value)
+            _receiptDTO.Rpn_Cheque = Val(txtcheqPOP.Value)
+            _receiptDTO.Bkc_Code = ddlBank.SelectedValue
+            _receiptDTO.Sw_Code = ddlSwipe.SelectedValue
+            _receiptDTO.Bp_Code = ddlBankpymt.SelectedValue
+            _receiptDTO.Rpc_CardNo = cardnoPOP.Value
+            _receiptDTO.Rpc_CardName = txtcardnmPOP.Value
+            _receiptDTO.Rpc_CcAuthCode = txtauthcodePOP.Value
+            Dim advances As New DataTable
+            advances.Columns.Add("ArSlno")
+            advances.Columns.Add("Amount")
+            For Each item As RepeaterItem In grdAdvance.Items
+                Dim taken As Decimal = Val(CType(item.FindControl("txtadvanceas"), HtmlInputText).Value)
+                If taken > 0 Then advances.Rows.Add(CType(item.FindControl("hdnarslno"), HtmlInputHidden).Value, taken)
+            Next
+            If hfmenu.Value = "R" AndAlso hdupdfrom.Value = "" AndAlso New VisitBLL().CheckVisit(_visitDto, doctors) = "" AndAlso Not SavePatient() Then Return False
+            Dim message As String = New VisitBLL().SaveVisit(_visitDto, _receiptDTO, doctors, Val(txtRegRenewalAmt.Value), Val(hidRegTaxAmount.Value), advances)
             If message <> "" Then
                 _genfun.RunScript(Me, "ShowError('Warning','" & message & "');", False)
                 Return False

@@ -91,6 +91,7 @@ Partial Public Class Registration
                     txtPatientID.Focus()
                 End If
 
+                hfPatientID.Value = txtPatientID.Value
                 LoadPatient("")
                 If Not hidCustCode.Value = "" Then
                     btncreditlmit_ServerClick(sender, e)

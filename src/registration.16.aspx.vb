@@ -108,8 +108,7 @@ Partial Class Registration
                         _DtData.Clear()
                         For j As Integer = 0 To RptProcedReq.Items.Count - 1
                             _drData = _DtData.NewRow()
-                            ' Serials are renumbered 1..n from the row position, so gaps left by
-                            ' earlier deletes close here.
+                            ' Serials are renumbered 1..n from the row position.
                             _drData("Slno") = j + 1
                             _drData("Procedure") = CType(.Items(j).FindControl("lblprocedure"), Label).Text
                             _drData("PC_CODE") = CType(.Items(j).FindControl("hidProcdreCode"), HtmlControls.HtmlInputHidden).Value
@@ -222,16 +221,15 @@ Partial Class Registration
                         For j As Integer = 0 To RptProcedReq.Items.Count - 1
                             If e.CommandArgument <> CType(.Items(j).FindControl("lblslno"), Label).Text Then
                                 _drData = _DtData.NewRow()
-                                ' Kept rows take their original position as serial. Deleting row 2
-                                ' of 3 leaves serials 1 and 3 until the next AddRow renumbers
-                                ' them.
-                                _drData("Slno") = j + 1
+                                ' Kept rows are renumbered 1..n, so an EditRow serial is the row's position.
+                                _drData("Slno") = _DtData.Rows.Count + 1
                                 _drData("Procedure") = CType(.Items(j).FindControl("lblprocedure"), Label).Text
                                 _drData("PC_CODE") = CType(.Items(j).FindControl("hidProcdreCode"), HtmlControls.HtmlInputHidden).Value
                                 _drData("INS_OPCOPAYPER") = CType(.Items(j).FindControl("lblOpCopay"), Label).Text
                                 _drData("INS_IPCOPAYPER") = CType(.Items(j).FindControl("lblIpCopay"), Label).Text
                                 _drData("INC_EXCLUDELIMIT") = CType(.Items(j).FindControl("EXCLUDELIMIT"), HtmlControls.HtmlInputCheckBox).Checked
                                 _drData("Saved") = CType(.Items(j).FindControl("hidSavd"), HtmlControls.HtmlInputHidden).Value
+                                _drData("Removed") = CType(.Items(j).FindControl("hidRemovd"), HtmlControls.HtmlInputHidden).Value
                                 _drData("Edited") = CType(.Items(j).FindControl("hidEditd"), HtmlControls.HtmlInputHidden).Value
                                 _DtData.Rows.Add(_drData)
                             End If

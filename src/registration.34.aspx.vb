@@ -149,7 +149,7 @@ Partial Class Registration
                     RunScript("ShowError('Warning','No registration renewal period set for doctor.contact administrator.');", False)
                     Return False
                 End If
-                If dt.Rows.Count > 0 Then
+                If dtfeedetails.Rows.Count > 0 Then
                     Dim Renfee As Double
                     Renfee = New RegistrationBLL().RegistrationRenewalFee(txtPatientID.Value, docode, clientdt, hdnschemecode.Value, cmbPatientType.SelectedValue, Session("HoCode"))
                     If Renfee > 0 Then

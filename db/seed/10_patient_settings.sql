@@ -22,7 +22,7 @@ INSERT INTO salutation VALUES ('1', 'Mister', 'Mr.', 'M'), ('2', 'Missis', 'Mrs.
 INSERT INTO department VALUES ('1', 'GENERAL MEDICINE', '1', 'OP'), ('2', 'PAEDIATRICS', '1', 'OP');
 INSERT INTO insurance VALUES ('1', 'GULF HEALTH INSURANCE');
 INSERT INTO tpa VALUES ('1', 'CARE TPA');
-INSERT INTO policy VALUES ('1', 'GOLD PLAN', '1', 'OP');
+INSERT INTO policy VALUES ('1', 'GOLD PLAN', '1', 'G');
 INSERT INTO scheme VALUES ('1', 'GENERAL SCHEME');
 INSERT INTO patient (pt_no, mh_code, ptd_date, ptd_renw, salutationcode, firstname, ptlastname, ptc_ptname, ptc_sex, ptd_dob,
   ptn_yearage, ptn_monthage, ptn_dayage, ptc_mobile, ptc_email, ptc_loadd1, ptc_nationality, nationalcode, pt_code, ptc_type,

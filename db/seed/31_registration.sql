@@ -9,10 +9,10 @@ UPDATE opparameter SET reg_pd_code = 'REG', con_pd_code = 'CON', ren_pd_code = '
 UPDATE opcounter SET ptc_code = 'G' WHERE ou_code = '1';
 UPDATE patienttype SET ptc_type = 'O';
 UPDATE proceduremast SET txc_code = CASE WHEN pd_code IN ('REG', 'REN', 'CON', 'SPL') THEN '1' ELSE '0' END;
-UPDATE policy SET tp_code = '1', sc_code = '1', poc_payerid = 'A001', po_maxlimit = 5000, po_ipmaxlimit = 20000, pon_maxceiling = 500,
+UPDATE policy SET tp_code = '1', sc_code = '1', poc_payerid = 'PAYER01', po_maxlimit = 5000, po_ipmaxlimit = 20000, pon_maxceiling = 500,
   po_concopaymentper = 10, po_opcopaymentper = 20, po_ipcopaymentper = 10, po_phcopaymentper = 10, po_phipcopaymentper = 0, po_opdeductper = 0,
   po_prodeductper = 0, po_opdeductamt = 50, po_prodeductamt = 0, poc_coperbasedon = 'N' WHERE po_code = '1';
-UPDATE insurance SET policynomin = 5, policynomax = 20, inc_payerid = 'A001', inc_receiverid = 'INS001', inc_username = 'his', inc_password = 'his',
+UPDATE insurance SET policynomin = 5, policynomax = 20, inc_payerid = 'PAYER01', inc_receiverid = 'INS001', inc_username = 'his', inc_password = 'his',
   inc_apidesc = 'MEDNET' WHERE in_code = '1';
 UPDATE tpa SET tpc_receiverid = 'TPA001' WHERE tp_code = '1';
 UPDATE doctor SET doc_regno = 'DHA-P-000' || do_code, doc_contype = 'N';

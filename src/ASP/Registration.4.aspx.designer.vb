@@ -708,6 +708,7 @@ Partial Public Class op_registration_aspx
         ctrl.ID = "radnone"
         ctrl.Text = "none"
         ctrl.GroupName = "patientclass"
+        ctrl.Checked = True
         built = ctrl
         Return built
     End Function

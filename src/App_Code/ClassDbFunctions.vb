@@ -11,7 +11,9 @@ Public Class ClassDbFunctions
     Private _transaction As NpgsqlTransaction
 
     Public Shared Function ConnectionString() As String
-        Return ConfigurationManager.ConnectionStrings("HIS").ConnectionString
+        ' Out of a web host (the tests) System.Web takes ConfigurationManager over; the AppDomain's config file still has the setting.
+        Return If(ConfigurationManager.ConnectionStrings("HIS"), ConfigurationManager.OpenMappedExeConfiguration(New ExeConfigurationFileMap With {
+            .ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile}, ConfigurationUserLevel.None).ConnectionStrings.ConnectionStrings("HIS")).ConnectionString
     End Function
 
     ''' <summary>Runs the given work in one transaction: every call on this instance inside it joins it.</summary>

@@ -1,6 +1,8 @@
 Namespace Cylaza.Mediware.CAS.Core
     Public Class ReceiptDTO
+        Public Property Bkc_Code As String
         Public Property Bl_Code As String
+        Public Property Bp_Code As String
         Public Property CardAmt As Decimal
         Public Property Cmt_Code As String
         Public Property Cn_Code As String
@@ -55,6 +57,7 @@ Namespace Cylaza.Mediware.CAS.Core
         Public Property Rpn_TotDeduct As Decimal
         Public Property Sa_Code As String
         Public Property Sc_Code As String
+        Public Property Sw_Code As String
         Public Property UserCode As String
         Public Property Vsc_SlNo As String
         Public Property firstname As String

@@ -19,7 +19,7 @@ Namespace Cylaza.Mediware.CAS.Domain
             _conditions.Clear()
         End Sub
 
-        ''' <summary>The conditions as " WHERE ...", their values appended to values as @p parameters numbered on from it.</summary>
+        ''' <summary>The conditions as " WHERE (...)" (bracketed, so callers may add conditions), their values appended to values as @p parameters numbered on from it.</summary>
         Public Function ToWhere(ByVal values As List(Of Object)) As String
             Dim sql As String = ""
             For i As Integer = 0 To _conditions.Count - 1
@@ -27,7 +27,7 @@ Namespace Cylaza.Mediware.CAS.Domain
                 sql &= _conditions(i).Item1 & " " & _conditions(i).Item2 & " @p" & values.Count
                 values.Add(_conditions(i).Item3)
             Next
-            Return If(sql = "", "", " WHERE " & sql)
+            Return If(sql = "", "", " WHERE (" & sql & ")")
         End Function
     End Class
 End Namespace

@@ -25,7 +25,7 @@ Namespace Cylaza.Mediware.CAS.Domain
                 "ptdesignation", "ptc_offphone", "ptc_spouseoccode", "ptc_spousebgcode", "ptc_rhstatus", "ptc_spouserhstatus", "ptn_marriageage",
                 "ptn_spousemarriageage", "ptc_qualification", "ptc_spousequalifiation", "ptc_custapprovalno", "ptd_custapprovaldt", "ptc_offempid",
                 "ptc_cncode", "vt_code"}
-            ' The layouts put the emirate in PtAddress4 or Emirates, its code in Ptc_Dtcode or DistEmiratesCode.
+            ' The layouts put the emirate in PtAddress4 or Emirates, its code in Ptc_Dtcode or DistEmiratesCode; no photo is kept as null.
             Dim values() As Object = {p.PtNo, d(p.PtDate), d(p.PtDate), p.UserCode, If(p.mhcode, p.HospitalCode), p.SalutationCode, p.PtFirstName,
                 p.PtMiddleName, p.PtLastName, p.PtFullName, p.PtGender, d(p.PtDOB), p.YearAge, p.MonthAge, p.DayAge, p.PtMobile, p.PtEmail,
                 p.PtHomePhone, p.PtFax, p.PtAddress1, p.PtAddress2, p.PtAddress3, If(p.PtAddress4, p.Emirates), p.PtPinCode, p.PtRegionCode,
@@ -35,7 +35,7 @@ Namespace Cylaza.Mediware.CAS.Domain
                 p.Ptc_Kincontactno, p.OccupationCode, p.MartalStatus, p.BloodGorup, p.BloodGorupCode, If(p.ptCode, p.PatientType), p.Ptc_Type,
                 p.ptType, p.SchemeCode, p.Cu_Code, p.Organisation, p.Ag_Code, p.PtServiceNo, p.PtcInsurance, If(p.IN_CODE, p.PtcInsuranceCompany),
                 p.Foreigner, p.Ptc_Patient, p.ptmlc, p.ptnRegFee, p.ptnTotal, p.Compulsoryvisit, p.DO_CODE, p.PTC_DOCNAME, p.PTC_HOSNAME,
-                p.PTC_PATIENTIMAGEPATH, p.PTC_PATIENTIMAGENAME, p.Ptc_FatherName, p.Ptc_MotherName, p.ptRelAge, p.ptRelSex, p.ptAnnInCome,
+                p.PTC_PATIENTIMAGEPATH, If(p.PTC_PATIENTIMAGENAME <> "", p.PTC_PATIENTIMAGENAME, Nothing), p.Ptc_FatherName, p.Ptc_MotherName, p.ptRelAge, p.ptRelSex, p.ptAnnInCome,
                 p.Ptc_Guardian, p.Ptc_Guard_Recode, p.Ptc_Spouse, p.Ptc_Retired, p.Ptc_Empid, p.Srm_Ed_Vc_Relation, p.Ptc_Desig, p.Ptc_Offphone,
                 p.Ptc_Spouseoccode, p.Ptc_Spousebgcode, p.Ptc_Rhstatus, p.Ptc_Spouserhstatus, p.Ptn_Marriageage, p.Ptn_Spousemarriageage,
                 p.Ptc_Qualification, p.Ptc_Spousequalifiation, p.Ptc_Custapprovalno, d(p.Ptd_Custapprovaldt), p.Ptc_Offempid, p.ptc_cncode,

@@ -137,9 +137,10 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return dataAccess.GetDataTable("select cs_code, csc_desc from consultsession where " & If(csCode <> "", "cs_code = @p0", "@p0::time between csc_fromtime and csc_totime order by csc_fromtime limit 1"), If(csCode <> "", csCode, timeOrToken))
         End Function
 
-        ''' <summary>"Y" when a doctor of the visit has begun the consultation (the visit can no longer be cancelled), "N" otherwise.</summary>
+        ''' <summary>"Y" when a doctor of the visit has raised service requests for the patient since the visit (it can no longer be cancelled), "N" otherwise.</summary>
         Public Function GetTransDoctorDetails(ByVal visitSlno As String) As String
-            Return dataAccess.ExecuteScalar("select case when exists (select 1 from opvisit where vsc_slno = @p0 and vsc_cancel = 'N' and vsc_status <> 'P') then 'Y' else 'N' end", If(visitSlno, "")).ToString()
+            Return dataAccess.ExecuteScalar("select case when exists (select 1 from opvisit v join servicerequest s on s.pt_no = v.pt_no and s.do_code = v.do_code and s.srd_date >= v.vsd_date " &
+                "where v.vsc_slno = @p0 and v.vsc_cancel = 'N') then 'Y' else 'N' end", If(visitSlno, "")).ToString()
         End Function
 
         ''' <summary>A visit (first doctor first) with the details a revisit copies.</summary>

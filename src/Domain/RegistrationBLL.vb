@@ -154,6 +154,9 @@ Namespace Cylaza.Mediware.CAS.Domain
                     Next
                     cancelled += dataAccess.ExecuteNonQuery("update opvisit set vsc_cancel = 'Y' where (vsc_slno = @p0 or rpc_slno = nullif(@p1, '')::integer) and vsc_cancel = 'N'", If(receipt.Vsc_SlNo, ""), receipt.Rpc_SlNo)
                     If receipt.Rpc_Ent = "N" Then dataAccess.ExecuteNonQuery("update patient set ptc_cancel = 'Y' where pt_no = @p0", receipt.Pt_No)
+                    ' A cancelled renewal visit takes the registration back to the last live renewal (or the registration date).
+                    dataAccess.ExecuteNonQuery("update patient p set ptd_renw = coalesce((select max(v.vsd_date) from opvisit v where v.pt_no = p.pt_no and v.vsc_from = 'V' and v.vsn_renfee > 0 and v.vsc_cancel = 'N'), p.ptd_date) " &
+                        "where p.pt_no = @p0 and exists (select 1 from opvisit c where (c.vsc_slno = @p1 or c.rpc_slno = nullif(@p2, '')::integer) and c.vsc_from = 'V' and c.vsn_renfee > 0)", receipt.Pt_No, If(receipt.Vsc_SlNo, ""), receipt.Rpc_SlNo)
                     dataAccess.ExecuteNonQuery("insert into applog (apc_docno, apd_docdate, apc_action, apc_before, apc_after, pt_no, us_code, apc_reason, created_us_code, apc_mhcode, apc_machine, apc_osuser, apc_modulefrom) " &
                         "values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12)", log.APC_DOCNO, log.APD_DOCDATE, log.APC_ACTION, log.APC_BEFORE, log.APC_AFTER, log.PT_NO,
                         log.US_CODE, log.APC_REASON, log.CREATED_US_CODE, log.apc_mhcode, log.APC_MACHINE, log.APC_OSUSER, log.APC_MODULEFROM)
@@ -297,7 +300,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public Function GetKIOSKRegPatients(ByVal prNo As String, ByVal regDate As Date, ByVal doCode As String) As DataTable
             Return dataAccess.GetDataTable("select k.*, k.prc_loadd1 || coalesce(', ' || k.prc_loadd2, '') as ptlocaladdress, " &
                 "coalesce(k.prn_yearage::text || 'Y ', '') || coalesce(k.prn_monthage::text || 'M ', '') || coalesce(k.prn_dayage::text || 'D', '') || ' / ' || coalesce(k.prc_sex, '') as age, " &
-                "case when coalesce(k.prc_signfilename, '') = '' then 'N' else 'Y' end as signed, d.doc_name, trim_scale(d.doctor_regfee) as docregfee, dp.dpc_desc, dp.dpc_ptnostartchar, " &
+                "case when coalesce(k.prc_signfilename, '') = '' then 'N' else 'Y' end as signed, d.doc_name, trim_scale(d.doctor_regfee) as docregfee, d.dp_code, dp.dpc_desc, dp.dpc_ptnostartchar, " &
                 "n.ncc_desc as ncc_nation, ms.msc_desc, oc.occ_desc, rl.rlc_desc, re.rec_desc, rg.rgc_desc, dt.dt_desc, st.st_desc as prst_desc, prg.rgc_desc as prrgc_desc, " &
                 "pdt.dt_desc as prdt_desc, pst.st_desc as permst_desc, rd.doc_name as refdocname, rh.mhc_name as refhospital " &
                 "from kioskregistration k left join doctor d on d.do_code = k.do_code left join department dp on dp.dp_code = d.dp_code " &

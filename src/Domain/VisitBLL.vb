@@ -24,29 +24,40 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return db.GetDataTable("select vsc_type, vsc_desc from visittype where vsc_nilfee = 'N' or @p1 = 'Y' or vsc_type = @p0 order by vsn_order, vsc_desc", current, nilFeeRight)
         End Function
 
+        ''' <summary>Why the visit cannot be saved ("Duplicate visit entry. Cannot save." or "Doctor is on leave"), or "" when it can.</summary>
+        Public Function CheckVisit(ByVal visit As VisitDto, ByVal doctors As DataTable, Optional ByVal tx As ClassDbFunctions = Nothing) As String
+            For Each row As DataRow In doctors.Rows
+                If Convert.ToInt32(If(tx, db).ExecuteScalar("select count(*) from opvisit where pt_no = @p0 and do_code = @p1 and coalesce(cs_code, '') = @p2" &
+                    " and vsd_date::date = @p3::date and mh_code = @p4 and vsc_cancel = 'N'", visit.PatientNo, row("DoCode"), row("SessionCode"), visit.VisitDate, visit.mh_Code)) > 0 Then
+                    Return "Duplicate visit entry. Cannot save."
+                ElseIf New DoctorBLL().CheckDoctorLeave(visit.VisitDate, row("DoCode"), row("SessionCode"), visit.mh_Code).Rows(0)("LeaveStatus") = "Y" Then
+                    Return "Doctor is on leave"
+                End If
+            Next
+            Return ""
+        End Function
+
         ''' <summary>
         ''' Saves a visit of the patient to each doctor row (DoCode, SessionCode, Dpcode, Token, ConsultFee, DisAmount, AdvFee,
-        ''' SpecialFee, TaxAmt, AdvTaxAmt, SplTaxAmt) and one receipt with a line per fee, in one transaction. Returns "" when
+        ''' SpecialFee, TaxAmt, AdvTaxAmt, SplTaxAmt) and one receipt with a line per fee (regFee with its tax regTax), in one transaction. Returns "" when
         ''' saved (the receipt's serial and number are set on the receipt), else the message that stopped it.
+        ''' advances: the patient's advances taken (ar_slno, amount), settled against the receipt.
         ''' </summary>
-        Public Function SaveVisit(ByVal visit As VisitDto, ByVal receipt As ReceiptDTO, ByVal doctors As DataTable, ByVal regFee As Decimal) As String
+        Public Function SaveVisit(ByVal visit As VisitDto, ByVal receipt As ReceiptDTO, ByVal doctors As DataTable, ByVal regFee As Decimal, ByVal regTax As Decimal, Optional ByVal advances As DataTable = Nothing) As String
             Dim message As String = ""
             Dim tx As New ClassDbFunctions
             tx.InTransaction(Sub()
-                For Each row As DataRow In doctors.Rows
-                    If Convert.ToInt32(tx.ExecuteScalar("select count(*) from opvisit where pt_no = @p0 and do_code = @p1 and coalesce(cs_code, '') = @p2" &
-                        " and vsd_date::date = @p3::date and mh_code = @p4 and vsc_cancel = 'N'", visit.PatientNo, row("DoCode"), row("SessionCode"), visit.VisitDate, visit.mh_Code)) > 0 Then
-                        message = "Duplicate visit entry. Cannot save."
-                    ElseIf New DoctorBLL().CheckDoctorLeave(visit.VisitDate, row("DoCode"), row("SessionCode"), visit.mh_Code).Rows(0)("LeaveStatus") = "Y" Then
-                        message = "Doctor is on leave"
-                    End If
-                    If message <> "" Then Return
-                Next
+                message = CheckVisit(visit, doctors, tx)
+                If message <> "" Then Return
                 visit.VisitSlNo = tx.ExecuteScalar("insert into numbersequence as q (nsc_prefix, nsn_last) values ('VISIT', 1) on conflict (nsc_prefix)" &
                     " do update set nsn_last = q.nsn_last + 1 returning nsn_last").ToString()
-                If String.IsNullOrEmpty(visit.VisitSlNoUnique) Then visit.VisitSlNoUnique = visit.VisitSlNo
+                If String.IsNullOrEmpty(visit.VisitSlNoUnique) Then
+                    visit.VisitSlNoUnique = tx.ExecuteScalar("insert into numbersequence as q (nsc_prefix, nsn_last) values ('VISITKEY', 1) on conflict (nsc_prefix)" &
+                        " do update set nsn_last = q.nsn_last + 1 returning nsn_last").ToString()
+                End If
                 Dim fees As New List(Of Object())
-                If regFee > 0 Then fees.Add({"RG", Nothing, regFee, 0D, 0D})
+                Dim revisit As Boolean = receipt.Rpc_Ent = "V"
+                If regFee > 0 Then fees.Add({If(revisit, "RN", "RG"), Nothing, regFee, 0D, regTax})
                 For Each row As DataRow In doctors.Rows
                     fees.Add({"CN", row("DoCode"), Val(row("ConsultFee")), Val(row("DisAmount")), Val(row("TaxAmt"))})
                     If Val(row("AdvFee")) > 0 Then fees.Add({"AD", row("DoCode"), Val(row("AdvFee")), 0D, Val(row("AdvTaxAmt"))})
@@ -58,12 +69,24 @@ Namespace Cylaza.Mediware.CAS.Domain
                 receipt.Rpn_NetAmt = receipt.Rpn_GroAmt - receipt.Rpn_DisAmt + tax
                 Dim credit As Decimal = If(receipt.Rpc_Cacr = "R", receipt.Rpn_NetAmt, 0D)
                 receipt.Rpc_SlNo = tx.ExecuteScalar("insert into receiptmast (rpc_no, rpd_date, pt_no, mh_code, cu_code, rpc_cacr, rpn_groamt, rpn_disamt, rpn_tottax, rpn_netamt," &
-                    " rpn_credit, rpn_outstand, rpn_ptpayable, rpn_cash, rpn_collected, vsc_slno, us_code, cn_code, bl_code, rpc_type)" &
-                    " values ('', @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p9, @p8 - @p9, @p8 - @p9, @p8 - @p9, @p10, @p11, @p12, @p13, 'OP') returning rpc_slno",
+                    " rpn_credit, rpn_outstand, rpn_ptpayable, rpn_cash, rpn_collected, vsc_slno, us_code, cn_code, bl_code, rpc_type, rpc_ent)" &
+                    " values ('', @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p9, @p8 - @p9, @p8 - @p9, @p8 - @p9, @p10, @p11, @p12, @p13, 'OP', @p14) returning rpc_slno",
                     visit.VisitDate, visit.PatientNo, visit.mh_Code, receipt.Cu_Code, receipt.Rpc_Cacr, receipt.Rpn_GroAmt, receipt.Rpn_DisAmt, tax, receipt.Rpn_NetAmt,
-                    credit, visit.VisitSlNo, receipt.UserCode, visit.cn_Code, receipt.Bl_Code).ToString()
+                    credit, visit.VisitSlNo, receipt.UserCode, visit.cn_Code, receipt.Bl_Code, receipt.Rpc_Ent).ToString()
+                ' A renewal paid with the visit renews the registration from the visit date.
+                If revisit AndAlso regFee > 0 Then tx.ExecuteNonQuery("update patient set ptd_renw = @p1 where pt_no = @p0", visit.PatientNo, visit.VisitDate)
                 receipt.Rpc_No = "OPR" & receipt.Rpc_SlNo
                 tx.ExecuteNonQuery("update receiptmast set rpc_no = @p1 where rpc_slno = @p0::int", receipt.Rpc_SlNo, receipt.Rpc_No)
+                Dim advance As Decimal = 0
+                For Each taken As DataRow In If(advances, New DataTable).Rows
+                    tx.ExecuteNonQuery("insert into advancesettle (ar_slno, rpc_slno, asn_amount) values (@p0::int, @p1::int, @p2::numeric)", taken(0), receipt.Rpc_SlNo, taken(1))
+                    tx.ExecuteNonQuery("update advancereceipt set arn_settledamt = arn_settledamt + @p1::numeric where ar_slno = @p0::int", taken(0), taken(1))
+                    advance += CDec(taken(1))
+                Next
+                ' The patient's share is paid first from the advances taken (ar_slno, amount), then by card and cheque; cash pays the rest.
+                tx.ExecuteNonQuery("update receiptmast set rpn_card = @p1, rpn_cheque = @p2, rpn_cash = greatest(rpn_ptpayable - @p3 - @p1 - @p2, 0), rpn_collected = rpn_ptpayable - @p3," &
+                    " bkc_code = nullif(@p4, '0'), sw_code = nullif(@p5, '0'), bp_code = nullif(@p6, '0'), rpc_cardno = @p7, rpc_cardname = @p8, rpc_ccauthcode = @p9 where rpc_slno = @p0::int",
+                    receipt.Rpc_SlNo, receipt.Rpn_Card, receipt.Rpn_Cheque, advance, receipt.Bkc_Code, receipt.Sw_Code, receipt.Bp_Code, receipt.Rpc_CardNo, receipt.Rpc_CardName, receipt.Rpc_CcAuthCode)
                 For i As Integer = 0 To fees.Count - 1
                     tx.ExecuteNonQuery("insert into receiptdetail (rpc_slno, rpn_no, rpc_code, do_code, rpn_groamt, rpn_disamt, rpn_tottax, rpn_netamt)" &
                         " values (@p0::int, @p1, @p2, @p3, @p4, @p5, @p6, @p4 - @p5 + @p6)", receipt.Rpc_SlNo, i + 1, fees(i)(0), fees(i)(1), fees(i)(2), fees(i)(3), fees(i)(4))
@@ -72,10 +95,10 @@ Namespace Cylaza.Mediware.CAS.Domain
                     Dim token As Integer = Val(row("Token"))
                     If token = 0 Then token = Val(GenerateToken(visit.VisitDate, row("DoCode"), row("SessionCode"), visit.mh_Code).Rows(0)("TokenNo").ToString())
                     tx.ExecuteNonQuery("insert into opvisit (vsc_slno, vsc_slnouniq, vs_no, mh_code, pt_no, do_code, cs_code, dp_code, vsd_date, vsn_token, rpc_slno, bk_slno," &
-                        " vsc_type, vsc_from, vsn_fee, vsc_mlc, vsc_ent, cn_code, us_code) values (@p0, @p1, @p0, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9::int, @p10, @p11, @p12," &
-                        " @p13, @p14, @p15, @p16, @p17)", visit.VisitSlNo, visit.VisitSlNoUnique, visit.mh_Code, visit.PatientNo, row("DoCode"), row("SessionCode"), row("Dpcode"),
-                        visit.VisitDate, token, receipt.Rpc_SlNo, visit.App_BkSlno, visit.vsc_Type, If(regFee > 0, "R", "V"), Val(row("ConsultFee")), If(visit.MLC, "Y", "N"),
-                        If(visit.EmergencyVisit, "Y", "N"), visit.cn_Code, receipt.UserCode)
+                        " vsc_type, vsc_from, vsn_fee, vsc_mlc, vsc_ent, cn_code, us_code, vsn_renfee) values (@p0, @p1, @p0, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9::int, @p10, @p11, @p12," &
+                        " @p13, @p14, @p15, @p16, @p17, @p18)", visit.VisitSlNo, visit.VisitSlNoUnique, visit.mh_Code, visit.PatientNo, row("DoCode"), row("SessionCode"), row("Dpcode"),
+                        visit.VisitDate, token, receipt.Rpc_SlNo, visit.App_BkSlno, visit.vsc_Type, If(revisit, "V", "R"), Val(row("ConsultFee")), If(visit.MLC, "Y", "N"),
+                        If(visit.EmergencyVisit, "Y", "N"), visit.cn_Code, receipt.UserCode, If(row Is doctors.Rows(0), regFee, 0D))
                 Next
             End Sub)
             Return message

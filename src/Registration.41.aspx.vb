@@ -65,6 +65,13 @@ Partial Class Registration
             _receiptDTO.Rpc_CardNo = cardnoPOP.Value
             _receiptDTO.Rpc_CardName = txtcardnmPOP.Value
             _receiptDTO.Rpc_CcAuthCode = txtauthcodePOP.Value
+            If cmbPaymentType.SelectedValue = "O" AndAlso chkInsurance.Checked Then
+                ' Insured: the policy chosen in the insurance grid and the patient's share as CalculatePatientPayable gave it (deductible, co-pay and tax).
+                _visitDto.InsuranceNo = hfInsuranceNo.Value
+                _receiptDTO.Ins_SlNo = hfInsuranceNo.Value
+                _receiptDTO.Rpn_PtPayable = Val(txtpatpayPOP.Value)
+                _receiptDTO.Rpn_TotCoPayment = _receiptDTO.Rpn_PtPayable
+            End If
             Dim advances As New DataTable
             advances.Columns.Add("ArSlno")
             advances.Columns.Add("Amount")

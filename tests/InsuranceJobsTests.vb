@@ -170,6 +170,28 @@ Public Class InsuranceJobsTests
         Assert.Equal("78.75", visit.Fields()("txtcashPOP"))
     End Sub
 
+    ''' <summary>J5 of an insured visit on P1301: the receipt leaves her the share btnreg showed (78.75), the insurer the rest of its net on credit;
+    ''' reopened from the receipt and from the visit, the page selects the policy again. The visit is cancelled before the checks.</summary>
+    <Fact>
+    Public Sub J5_InsuredVisitIsSavedWithItsPolicyAndThePatientsShare()
+        Dim browser = Open("V")
+        browser.PostBack("btPatientSearch", Values("txtPatientID", Layla, "hfPatientID", Layla))
+        browser.PostBack("btnreg", Values("chkInsurance", "on", "cmbPaymentType", "O", "grdInsurance$ctl02$chkSelect", "on", "hfInsuranceNo", "P1301"))
+        browser.PostBack("btnadvsav")
+        Dim receipt = browser.Fields()("hdnrpcslno"), visit = browser.Fields()("hdnvisitslno")
+        Dim byReceipt = Site.SignedIn(), byVisit = Site.SignedIn()
+        byReceipt.Request(Site.Page & "?from=Patientsearch&ptno=" & Layla & "&rpcslno=" & receipt)
+        byVisit.Request(Site.Page & "?from=OPVisitEntrySearch&ptno=" & Layla & "&rpcslno=" & receipt & "&vscslno=" & visit)
+        Dim visitPage = byVisit.Html
+        byVisit.PostBack("btDeletePatient", Values("hdnreason", "test"))
+        Dim net = Regex.Match(Messages(browser), "^Visit saved\. Receipt No: OPR\d+, amount (\d+\.\d\d)$").Groups(1).Value
+        Assert.Equal({net, "78.75", "P1301"}, {"lbltotAmount", "hidCash", "grdInsurance$ctl02$hidInsSlno"}.Select(Function(f) byReceipt.Fields()(f)))
+        Dim selected = "$('#chkInsurance').prop('checked', true); $('#grdInsurance').find('tr:eq(1)')"
+        Assert.Contains(selected, byReceipt.Html)
+        Assert.Contains(selected, visitPage)
+        Assert.Equal("Visit cancelled successfully.", Messages(byVisit))
+    End Sub
+
     <Fact>
     Public Sub NewPolicyIsAcceptedOnlyWhenTodayFallsWithinItsDates()
         Dim browser = NewInsuredRegistration()

@@ -3,6 +3,8 @@ Imports System.Text
 Imports System.Text.RegularExpressions
 Imports System.Web
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' A browser for the started site (README): keeps the session cookie, signs in, and posts the page's server controls
 ''' back as its script does (__EVENTTARGET with the form's rendered fields).

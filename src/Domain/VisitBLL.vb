@@ -41,7 +41,8 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' Saves a visit of the patient to each doctor row (DoCode, SessionCode, Dpcode, Token, ConsultFee, DisAmount, AdvFee,
         ''' SpecialFee, TaxAmt, AdvTaxAmt, SplTaxAmt) and one receipt with a line per fee (regFee with its tax regTax), in one transaction. Returns "" when
         ''' saved (the receipt's serial and number are set on the receipt), else the message that stopped it.
-        ''' advances: the patient's advances taken (ar_slno, amount), settled against the receipt.
+        ''' advances: the patient's advances taken (ar_slno, amount), settled against the receipt. An insured receipt (Ins_SlNo set, "" for a policy
+        ''' not on file) leaves the patient Rpn_PtPayable and the insurer the rest on credit; receipt and visits carry the policy.
         ''' </summary>
         Public Function SaveVisit(ByVal visit As VisitDto, ByVal receipt As ReceiptDTO, ByVal doctors As DataTable, ByVal regFee As Decimal, ByVal regTax As Decimal, Optional ByVal advances As DataTable = Nothing) As String
             Dim message As String = ""
@@ -67,12 +68,12 @@ Namespace Cylaza.Mediware.CAS.Domain
                 receipt.Rpn_DisAmt = fees.Sum(Function(f) CDec(f(3)))
                 Dim tax As Decimal = fees.Sum(Function(f) CDec(f(4)))
                 receipt.Rpn_NetAmt = receipt.Rpn_GroAmt - receipt.Rpn_DisAmt + tax
-                Dim credit As Decimal = If(receipt.Rpc_Cacr = "R", receipt.Rpn_NetAmt, 0D)
+                Dim credit As Decimal = If(receipt.Rpc_Cacr = "R", receipt.Rpn_NetAmt, If(receipt.Ins_SlNo Is Nothing, 0D, receipt.Rpn_NetAmt - receipt.Rpn_PtPayable))
                 receipt.Rpc_SlNo = tx.ExecuteScalar("insert into receiptmast (rpc_no, rpd_date, pt_no, mh_code, cu_code, rpc_cacr, rpn_groamt, rpn_disamt, rpn_tottax, rpn_netamt," &
-                    " rpn_credit, rpn_outstand, rpn_ptpayable, rpn_cash, rpn_collected, vsc_slno, us_code, cn_code, bl_code, rpc_type, rpc_ent)" &
-                    " values ('', @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p9, @p8 - @p9, @p8 - @p9, @p8 - @p9, @p10, @p11, @p12, @p13, 'OP', @p14) returning rpc_slno",
+                    " rpn_credit, rpn_outstand, rpn_ptpayable, rpn_cash, rpn_collected, vsc_slno, us_code, cn_code, bl_code, rpc_type, rpc_ent, ins_slno, rpn_totcopayment)" &
+                    " values ('', @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p9, @p8 - @p9, @p8 - @p9, @p8 - @p9, @p10, @p11, @p12, @p13, 'OP', @p14, nullif(@p15, ''), @p16) returning rpc_slno",
                     visit.VisitDate, visit.PatientNo, visit.mh_Code, receipt.Cu_Code, receipt.Rpc_Cacr, receipt.Rpn_GroAmt, receipt.Rpn_DisAmt, tax, receipt.Rpn_NetAmt,
-                    credit, visit.VisitSlNo, receipt.UserCode, visit.cn_Code, receipt.Bl_Code, receipt.Rpc_Ent).ToString()
+                    credit, visit.VisitSlNo, receipt.UserCode, visit.cn_Code, receipt.Bl_Code, receipt.Rpc_Ent, receipt.Ins_SlNo, receipt.Rpn_TotCoPayment).ToString()
                 ' A renewal paid with the visit renews the registration from the visit date.
                 If revisit AndAlso regFee > 0 Then tx.ExecuteNonQuery("update patient set ptd_renw = @p1 where pt_no = @p0", visit.PatientNo, visit.VisitDate)
                 receipt.Rpc_No = "OPR" & receipt.Rpc_SlNo
@@ -95,10 +96,10 @@ Namespace Cylaza.Mediware.CAS.Domain
                     Dim token As Integer = Val(row("Token"))
                     If token = 0 Then token = Val(GenerateToken(visit.VisitDate, row("DoCode"), row("SessionCode"), visit.mh_Code).Rows(0)("TokenNo").ToString())
                     tx.ExecuteNonQuery("insert into opvisit (vsc_slno, vsc_slnouniq, vs_no, mh_code, pt_no, do_code, cs_code, dp_code, vsd_date, vsn_token, rpc_slno, bk_slno," &
-                        " vsc_type, vsc_from, vsn_fee, vsc_mlc, vsc_ent, cn_code, us_code, vsn_renfee) values (@p0, @p1, @p0, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9::int, @p10, @p11, @p12," &
-                        " @p13, @p14, @p15, @p16, @p17, @p18)", visit.VisitSlNo, visit.VisitSlNoUnique, visit.mh_Code, visit.PatientNo, row("DoCode"), row("SessionCode"), row("Dpcode"),
+                        " vsc_type, vsc_from, vsn_fee, vsc_mlc, vsc_ent, cn_code, us_code, vsn_renfee, ins_slno) values (@p0, @p1, @p0, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9::int, @p10, @p11, @p12," &
+                        " @p13, @p14, @p15, @p16, @p17, @p18, nullif(@p19, ''))", visit.VisitSlNo, visit.VisitSlNoUnique, visit.mh_Code, visit.PatientNo, row("DoCode"), row("SessionCode"), row("Dpcode"),
                         visit.VisitDate, token, receipt.Rpc_SlNo, visit.App_BkSlno, visit.vsc_Type, If(revisit, "V", "R"), Val(row("ConsultFee")), If(visit.MLC, "Y", "N"),
-                        If(visit.EmergencyVisit, "Y", "N"), visit.cn_Code, receipt.UserCode, If(row Is doctors.Rows(0), regFee, 0D))
+                        If(visit.EmergencyVisit, "Y", "N"), visit.cn_Code, receipt.UserCode, If(row Is doctors.Rows(0), regFee, 0D), visit.InsuranceNo)
                 Next
             End Sub)
             Return message

@@ -8,18 +8,6 @@ Public Class InsuranceJobsTests
     Private Const Item As String = "RptRegistration$ctl01$"
     Private Const Layla As String = "OP101301"
 
-    Private Shared Function Values(ByVal ParamArray pairs() As String) As Dictionary(Of String, String)
-        Dim result As New Dictionary(Of String, String)
-        For i As Integer = 0 To pairs.Length - 1 Step 2
-            result(pairs(i)) = pairs(i + 1)
-        Next
-        Return result
-    End Function
-
-    Private Shared Function Messages(ByVal browser As Site) As String
-        Return String.Join(" ", Regex.Matches(browser.Html, "ShowError\('\w+', ?'([^']*)'\)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value))
-    End Function
-
     Private Shared Function Label(ByVal browser As Site, ByVal id As String) As String
         Return Regex.Match(browser.Html, "<span id=""" & id & """[^>]*>([^<]*)<").Groups(1).Value
     End Function

@@ -7,18 +7,6 @@ Imports Cylaza.Mediware.CAS.Domain
 Public Class PatientRecordJobsTests
     Private Const Footer As String = "RptRegistration$ctl01$"
 
-    Private Shared Function Values(ByVal ParamArray pairs() As String) As Dictionary(Of String, String)
-        Dim result As New Dictionary(Of String, String)
-        For i As Integer = 0 To pairs.Length - 1 Step 2
-            result(pairs(i)) = pairs(i + 1)
-        Next
-        Return result
-    End Function
-
-    Private Shared Function Messages(ByVal browser As Site) As String
-        Return String.Join(" ", Regex.Matches(browser.Html, "ShowError\('\w+', ?'([^']*)'\)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value))
-    End Function
-
     ''' <summary>Opens the page for a revisit and finds the patient, as the search does.</summary>
     Private Shared Function Revisit(ByVal ptNo As String) As Site
         Dim browser = Site.SignedIn()

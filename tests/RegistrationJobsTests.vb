@@ -7,18 +7,6 @@ Public Class RegistrationJobsTests
     Private Shared ReadOnly Huda() As String = {"36", "DR. HUDA KAREEM", "1", "GENERAL MEDICINE"}
     Private Shared ReadOnly Yusuf() As String = {"37", "DR. YUSUF NAIR", "2", "PAEDIATRICS"}
 
-    Private Shared Function Values(ByVal ParamArray pairs() As String) As Dictionary(Of String, String)
-        Dim result As New Dictionary(Of String, String)
-        For i As Integer = 0 To pairs.Length - 1 Step 2
-            result(pairs(i)) = pairs(i + 1)
-        Next
-        Return result
-    End Function
-
-    Private Shared Function Messages(ByVal browser As Site) As String
-        Return String.Join(" ", Regex.Matches(browser.Html, "ShowError\('\w+', ?'([^']*)'\)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value))
-    End Function
-
     ''' <summary>The name prefix of the repeater's footer row (the doctor entry), wherever it is rendered.</summary>
     Private Shared Function Footer(ByVal browser As Site) As String
         Return Regex.Match(browser.Html, "name=""(RptRegistration\$ctl\d+\$)txtDoctor""").Groups(1).Value

@@ -79,3 +79,18 @@ Public Class Site
         Return If(m.Success, HttpUtility.HtmlDecode(m.Groups(1).Value), Nothing)
     End Function
 End Class
+
+''' <summary>What the job tests post and read: form values given in pairs, and the messages the page reported through ShowError.</summary>
+Public Module PageForm
+    Public Function Values(ByVal ParamArray pairs() As String) As Dictionary(Of String, String)
+        Dim result As New Dictionary(Of String, String)
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            result(pairs(i)) = pairs(i + 1)
+        Next
+        Return result
+    End Function
+
+    Public Function Messages(ByVal browser As Site) As String
+        Return String.Join(" ", Regex.Matches(browser.Html, "ShowError\('\w+', ?'([^']*)'\)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value))
+    End Function
+End Module

@@ -80,7 +80,9 @@ Partial Class Registration
                 If taken > 0 Then advances.Rows.Add(CType(item.FindControl("hdnarslno"), HtmlInputHidden).Value, taken)
             Next
             If hfmenu.Value = "R" AndAlso hdupdfrom.Value = "" AndAlso New VisitBLL().CheckVisit(_visitDto, doctors) = "" AndAlso Not SavePatient() Then Return False
-            Dim message As String = New VisitBLL().SaveVisit(_visitDto, _receiptDTO, doctors, Val(txtRegRenewalAmt.Value), Val(hidRegTaxAmount.Value), advances)
+            ' A new policy that btnreg took from the insurance fields in this request is stored with the visit.
+            Dim insurance As InsuranceDto = If(_receiptDTO.Ins_SlNo IsNot Nothing AndAlso _receiptDTO.Ins_SlNo = "" AndAlso Not String.IsNullOrEmpty(_insuranceDto.InsuranceCode), _insuranceDto, Nothing)
+            Dim message As String = New VisitBLL().SaveVisit(_visitDto, _receiptDTO, doctors, Val(txtRegRenewalAmt.Value), Val(hidRegTaxAmount.Value), advances, insurance)
             If message <> "" Then
                 _genfun.RunScript(Me, "ShowError('Warning','" & message & "');", False)
                 Return False

@@ -191,4 +191,17 @@ Public Class InsuranceJobsTests
         Assert.Contains("Do you want to settle patient payable amount now?", browser.Html)
     End Sub
 
+    ''' <summary>A new policy entered with a registration that leaves the patient nothing to pay (no co-pay or deductible), so btnreg saves
+    ''' the visit in the same request: the policy is stored as the new patient's and carried by the visit.</summary>
+    <Fact>
+    Public Sub NewPolicyEnteredWithTheRegistrationIsStoredWithTheVisit()
+        Dim browser = NewInsuredRegistration()
+        browser.PostBack("btnreg", Values("radio", "rdoCoPayNet", "txtCoPayPer", "0", "txtDedAmtConsult", "0", "txtDeductConsultPer", "0", "txtEmail", "new.policy@example.com"))
+        Assert.Matches("^Visit saved\. Receipt No: OPR\d+", Messages(browser))
+        Dim patient = browser.Fields()("txtPatientID")
+        Dim visit = Open("V")
+        visit.PostBack("btbindinsurancegrid", Values("txtPatientID", patient, "hfPatientID", patient))
+        Assert.Equal("POL-778899", visit.Fields()("grdInsurance$ctl02$hidPolicyNo"))
+    End Sub
+
 End Class

@@ -42,14 +42,28 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' SpecialFee, TaxAmt, AdvTaxAmt, SplTaxAmt) and one receipt with a line per fee (regFee with its tax regTax), in one transaction. Returns "" when
         ''' saved (the receipt's serial and number are set on the receipt), else the message that stopped it.
         ''' advances: the patient's advances taken (ar_slno, amount), settled against the receipt. An insured receipt (Ins_SlNo set, "" for a policy
-        ''' not on file) leaves the patient Rpn_PtPayable and the insurer the rest on credit; receipt and visits carry the policy.
+        ''' not on file) leaves the patient Rpn_PtPayable and the insurer the rest on credit; receipt and visits carry the policy. A policy not on
+        ''' file that the page entered (insurance) is first stored as the patient's.
         ''' </summary>
-        Public Function SaveVisit(ByVal visit As VisitDto, ByVal receipt As ReceiptDTO, ByVal doctors As DataTable, ByVal regFee As Decimal, ByVal regTax As Decimal, Optional ByVal advances As DataTable = Nothing) As String
+        Public Function SaveVisit(ByVal visit As VisitDto, ByVal receipt As ReceiptDTO, ByVal doctors As DataTable, ByVal regFee As Decimal, ByVal regTax As Decimal,
+                                  Optional ByVal advances As DataTable = Nothing, Optional ByVal insurance As InsuranceDto = Nothing) As String
             Dim message As String = ""
             Dim tx As New ClassDbFunctions
             tx.InTransaction(Sub()
                 message = CheckVisit(visit, doctors, tx)
                 If message <> "" Then Return
+                If insurance IsNot Nothing AndAlso receipt.Ins_SlNo = "" Then
+                    receipt.Ins_SlNo = tx.ExecuteScalar("insert into patinsurance (pt_no, in_code, po_code, tp_code, tpa_id, or_code, sc_code, ins_policyno, inc_memberid, poc_type," &
+                        " ind_pfdate, ind_pto, ind_maxlimit, ind_ipmaxlimit, op_concopaymentper, op_copaymentper, opn_deductper, opn_prodeductper, op_deductamt, opn_prodeductamt," &
+                        " ipn_copayphper, ipn_copayprocper, ipc_coperbasedon, opc_coperbasedon, opc_copayforall, inc_reason) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8," &
+                        " @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p22, @p23, @p24, @p25) returning ins_slno", visit.PatientNo,
+                        insurance.InsuranceCode, insurance.PolicyCode, insurance.TPACode, insurance.TPAId, insurance.OrganisationCode, insurance.SchemeCode, insurance.PolicyNumber,
+                        insurance.InsuranceMemberID, insurance.PolicyType, insurance.FromDate, insurance.ToDate, insurance.MaxLimit_OP, insurance.IpMaxLimit,
+                        insurance.OPConsultCoPaymentPer, insurance.OPCoPaymentPer, insurance.OpDeductPer, insurance.OpDeductProcPer, insurance.OPDeductAmt,
+                        insurance.OpDeductProcAmount, insurance.IPCoPayPHPer, insurance.IPCoPayProcPer, insurance.IPCoPerBasedOn, insurance.OPCoPerBasedOn,
+                        insurance.OPCopayForAll, insurance.Reason).ToString()
+                    visit.InsuranceNo = receipt.Ins_SlNo
+                End If
                 visit.VisitSlNo = tx.ExecuteScalar("insert into numbersequence as q (nsc_prefix, nsn_last) values ('VISIT', 1) on conflict (nsc_prefix)" &
                     " do update set nsn_last = q.nsn_last + 1 returning nsn_last").ToString()
                 If String.IsNullOrEmpty(visit.VisitSlNoUnique) Then

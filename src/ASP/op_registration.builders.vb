@@ -773,11 +773,14 @@ Partial Public Class op_registration_aspx
     ''' the repeaters' templates as their items are made. The page's code-behind reads the same controls, and handles
     ''' their events, through its own fields of the same names, so each control is handed on to it at those points.
     ''' </summary>
+    Private Shared ReadOnly HandedOnFields As Reflection.PropertyInfo()() = GetType(op_registration_aspx).GetProperties(
+        Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.DeclaredOnly).Select(
+        Function(field) {field, GetType(Global.Registration).GetProperty(field.Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)}).Where(
+        Function(pair) pair(1) IsNot Nothing AndAlso pair(1).CanWrite AndAlso pair(0).CanRead).ToArray()
+
     Private Sub HandOnControls(ByVal sender As Object, ByVal e As EventArgs)
-        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-        For Each field As Reflection.PropertyInfo In GetType(op_registration_aspx).GetProperties(flags Or Reflection.BindingFlags.DeclaredOnly)
-            Dim codeBehind As Reflection.PropertyInfo = GetType(Global.Registration).GetProperty(field.Name, flags)
-            If codeBehind Is Nothing OrElse Not codeBehind.CanWrite OrElse Not field.CanRead Then Continue For
+        For Each pair As Reflection.PropertyInfo() In HandedOnFields
+            Dim field As Reflection.PropertyInfo = pair(0), codeBehind As Reflection.PropertyInfo = pair(1)
             Dim value As Object = field.GetValue(Me, Nothing)
             If value Is codeBehind.GetValue(Me, Nothing) Then Continue For
             codeBehind.SetValue(Me, value, Nothing)

@@ -37,6 +37,7 @@ Partial Class Registration
 
 
                 Next
+                lbltotaltax.Value = FormatNumber(Val(hidRegTaxAmount.Value) + Convert.ToDouble(advanceTax) + Convert.ToDouble(SplTax) + Val(hidMlcTaxAmount.Value) + Convert.ToDouble(serviceTax), decimalCount, , , TriState.False)
 
                 'Discount amount
                 If isrenewal = True Then
@@ -80,6 +81,7 @@ Partial Class Registration
 
                     advanceTax = advanceTax + Convert.ToDouble(IIf((CType(RptRegistration.Items(i).FindControl("hidAdvTaxAmount"), HtmlInputHidden).Value = ""), "0", CType(RptRegistration.Items(i).FindControl("hidAdvTaxAmount"), HtmlInputHidden).Value))
                 Next
+                lbltotaltax.Value = FormatNumber(Val(hidRegTaxAmount.Value) + Convert.ToDouble(advanceTax) + Convert.ToDouble(SplTax) + Val(hidMlcTaxAmount.Value) + Convert.ToDouble(serviceTax), decimalCount, , , TriState.False)
 
                 'Discount amount
                 If isrenewal = True Then
@@ -114,11 +116,10 @@ Partial Class Registration
 
             End If
 
-            lbltotaltax.Value = FormatNumber(Val(hidRegTaxAmount.Value) + Convert.ToDouble(advanceTax) + Convert.ToDouble(SplTax) + Val(hidMlcTaxAmount.Value) + Convert.ToDouble(serviceTax), decimalCount, , , TriState.False)
 
-            txtpatpayPOP.Value = CDbl(hidTotPayable.Value) - Convert.ToDouble(Convert.ToDecimal(IIf(lblAdvance.InnerText <> "", lblAdvance.InnerText, "0")))
+            txtpatpayPOP.Value = CDbl(lbltotAmount.Value) - Convert.ToDouble(Convert.ToDecimal(IIf(lblAdvance.InnerText <> "", lblAdvance.InnerText, "0")))
 
-            txtcashPOP.Value = CDbl(hidTotPayable.Value) - Convert.ToDouble(Convert.ToDecimal(IIf(lblAdvance.InnerText <> "", lblAdvance.InnerText, "0")))
+            txtcashPOP.Value = CDbl(lbltotAmount.Value) - Convert.ToDouble(Convert.ToDecimal(IIf(lblAdvance.InnerText <> "", lblAdvance.InnerText, "0")))
             Dim pat As Double = Convert.ToDouble(IIf(txtpatpayPOP.Value <> "", txtpatpayPOP.Value, "0")) - (Convert.ToDouble(IIf(txtcheqPOP.Value <> "", txtcheqPOP.Value, "0")) + Convert.ToDouble(IIf(txtcreditPOP.Value <> "", txtcreditPOP.Value, "0")))
             Dim bala As Double = 0
             If pat >= Convert.ToDouble(IIf(txtcashPOP.Value <> "", txtcashPOP.Value, "0")) Then

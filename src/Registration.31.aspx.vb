@@ -39,7 +39,7 @@ Partial Class Registration
 
             Res.Close()
             If Res.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
-                If InStr(Res.StatusDescription, "The system cannot find the path specified", CompareMethod.Binary) > 0 Then
+                If InStr(Res.StatusDescription, "The system cannot find the path specified", CompareMethod.Binary) > 0 OrElse InStr(Res.StatusDescription, "No such file or directory", CompareMethod.Binary) > 0 Then
                     If Me.FolderCreateID(patientfolder, userName, pass, ftpPath, patientfolder) Then
                         If Me.FolderCreateID(folder_name, userName, pass, ftpPath, patientfolder) Then
                             Return True

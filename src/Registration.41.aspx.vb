@@ -4,11 +4,16 @@ Imports Cylaza.Mediware.CAS.Core
 Partial Class Registration
     Inherits System.Web.UI.Page
 
+    ''' <summary>Runs the page only for a signed-in user; any other request ends with the redirect to the sign-in.</summary>
+    Public Overrides Sub ProcessRequest(ByVal context As HttpContext)
+        If _genfun.CheckSession() Then MyBase.ProcessRequest(context)
+    End Sub
+
     ''' <summary>
     ''' Saves the visit of the patient in txtPatientID to each doctor of the doctor repeater, with its token, and the
     ''' receipt with a line per fee (the registration or renewal fee, and each doctor's consultation, advance-booking
     ''' and special fee with discount and tax), paid from the advances taken in the advance grid, by card (swipe machine, bank) or
-    ''' cheque and cash for the rest; a new registration first saves the patient (SavePatient) unless the visit is refused.
+    ''' cheque and cash for the rest; a new registration first saves the patient (GetPatientDto) under the next patient number unless the visit is refused.
     ''' In update mode only the patient's edited details are saved.
     ''' </summary>
     Private Function SaveVisit() As Boolean
@@ -79,14 +84,24 @@ Partial Class Registration
                 Dim taken As Decimal = Val(CType(item.FindControl("txtadvanceas"), HtmlInputText).Value)
                 If taken > 0 Then advances.Rows.Add(CType(item.FindControl("hdnarslno"), HtmlInputHidden).Value, taken)
             Next
-            If hfmenu.Value = "R" AndAlso hdupdfrom.Value = "" AndAlso New VisitBLL().CheckVisit(_visitDto, doctors) = "" AndAlso Not SavePatient() Then Return False
-            ' A new policy that btnreg took from the insurance fields in this request is stored with the visit.
+            If hfmenu.Value = "R" AndAlso hdupdfrom.Value = "" AndAlso New VisitBLL().CheckVisit(_visitDto, doctors) = "" Then
+                Dim patient As PatientDto = GetPatientDto()
+                If patient Is Nothing Then Return False
+                Call New PatientBLL().SavePatientRegistration(patient, hfDPshortcode.Value)
+                Call New PatientBLL().SaveForeigner(patient)
+                hfPatientID.Value = patient.PtNo
+                _visitDto.PatientNo = patient.PtNo
+                LoadPatient("")
+            End If
+            ' A new policy that btnreg took from the insurance fields, in this request or an earlier one, is stored with the visit.
+            If String.IsNullOrEmpty(_insuranceDto.InsuranceCode) AndAlso ViewState("InsuranceDto") IsNot Nothing Then _insuranceDto = ViewState("InsuranceDto")
             Dim insurance As InsuranceDto = If(_receiptDTO.Ins_SlNo IsNot Nothing AndAlso _receiptDTO.Ins_SlNo = "" AndAlso Not String.IsNullOrEmpty(_insuranceDto.InsuranceCode), _insuranceDto, Nothing)
             Dim message As String = New VisitBLL().SaveVisit(_visitDto, _receiptDTO, doctors, Val(txtRegRenewalAmt.Value), Val(hidRegTaxAmount.Value), advances, insurance)
             If message <> "" Then
                 _genfun.RunScript(Me, "ShowError('Warning','" & message & "');", False)
                 Return False
             End If
+            ViewState("InsuranceDto") = Nothing
             hdnrpcslno.Value = _receiptDTO.Rpc_SlNo
             hdnvisitslno.Value = _visitDto.VisitSlNo
             _genfun.RunScript(Me, "ShowError('Information','Visit saved. Receipt No: " & _receiptDTO.Rpc_No & ", amount " & _receiptDTO.Rpn_NetAmt.ToString("0.00") & "');", False)

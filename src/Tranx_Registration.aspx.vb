@@ -129,6 +129,10 @@ Partial Public Class Registration
 
             End If
 
+            ' The row's amount (fee, advance and special fee, as btDoctor worked it out) takes the new special fee in place of the one it held.
+            With RptRegistration.Controls(RptRegistration.Controls.Count - 1).Controls(0)
+                CType(.FindControl("txtAmount"), HtmlInputText).Value = Val(CType(.FindControl("txtAmount"), HtmlInputText).Value) - Val(CType(.FindControl("txtSpecialFee"), HtmlInputText).Value) + Convert.ToDouble(docsplfee)
+            End With
             DirectCast(RptRegistration.Controls(RptRegistration.Controls.Count - 1).Controls(0).FindControl("txtSpecialFee"), HtmlInputText).Value = docsplfee
 
             If Convert.ToDouble(docsplfee) <> "0" Then

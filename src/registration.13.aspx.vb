@@ -458,6 +458,8 @@ Partial Public Class Registration
                 End If
 
             End If
+            ' A new policy taken above is handed on to the save, which may come in a later request (btnadvsav).
+            ViewState("InsuranceDto") = If(String.IsNullOrEmpty(_insuranceDto.InsuranceCode), Nothing, _insuranceDto)
 
             ' hdnopccashcollect keeps its previous value when no fee row exists. A value of "Y"
             ' keeps the cash and credit collection branches below from opening.

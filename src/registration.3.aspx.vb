@@ -1202,7 +1202,7 @@ Partial Public Class Registration
                 cmbrefdoctor.DataTextField = dtxrefdoc.Columns("DOC_NAME").ToString()
                 cmbrefdoctor.DataValueField = dtxrefdoc.Columns("val").ToString()
                 cmbrefdoctor.DataBind()
-                cmbrefdoctor.SelectedIndex = 0
+                If dtxrefdoc.Rows.Count > 0 Then cmbrefdoctor.SelectedIndex = 0
                 RunScript("$('#cmbrefdoctor').removeAttr('disabled');", True)
             Else
                 cmbrefdoctor.Value = ""

@@ -95,7 +95,7 @@ Public Class AdvanceCreditJobsTests
         form = Post(browser, "btnAdvanceSplit")
         Assert.Equal({"1000", total.ToString("0.00", CultureInfo.InvariantCulture)}, {form("hidTotalAdvance"), form("grdAdvance$ctl01$txtadvanceas")})
         form = Post(browser, "btAmount", "grdAdvance$ctl01$txtadvanceas", "100.00", "hidadvance", "100.00")
-        Assert.Equal(Val(form("hidTotPayable")) - 100, Val(form("txtcashPOP")))
+        Assert.Equal(total - 100, Val(form("txtcashPOP")))
         Post(browser, "btValidate")
         Assert.Contains("ShowCashCollection();", browser.Html)
         Assert.Contains("""Bkc_Code"":""2""", Method(browser, "GetSwipeMachine", "{""SwCode"":""2""}"))
@@ -172,10 +172,16 @@ Public Class AdvanceCreditJobsTests
         Assert.Contains("$('#cmbrefdoctor').attr('disabled','disabled');", browser.Html)
         Assert.Contains("$('#srchregbtn').css('visibility','visible');", browser.Html)
         Assert.Empty(Messages(browser))
+        ' A patient with no visit in the cross-consultation days gets an empty list, and the page loads on to its end.
+        browser = Opened("V")
+        Post(browser, "btPatientSearch", "txtPatientID", NewPatient())
+        Post(browser, "crosscnlBTN", "chkcrosscnsltn", "on")
+        Assert.Matches("<select name=""cmbrefdoctor""[^>]*>\s*</select>", browser.Html)
+        Assert.Contains("$('#srchregbtn').css('visibility','visible');", browser.Html)
     End Sub
 
     <Fact>
-    Public Sub AdvanceBalance_SavedVisitSettlesTheAdvancesTakenAndTheirBalancesFollow()
+    Public Sub AdvanceBalance_SavedVisitSettlesTheAdvancesTakenAndACancelGivesThemBack()
         Dim ptNo = NewPatient(Advance, "insert into advancereceipt (ar_no, ard_date, pt_no, mh_code, arc_description, arn_amount) values ('B' || @p0, localtimestamp, @p0, '1', 'OP ADVANCE', 200)")
         Dim bill As New OPBillBLL
         Dim open = Function() bill.GetAdvance(ptNo, "1", "OPR", "", Date.MinValue, "", False, Date.MinValue).Rows.Cast(Of DataRow)()
@@ -199,6 +205,10 @@ Public Class AdvanceCreditJobsTests
         Assert.Equal({1000D, 100D}, settled.Select(Function(r) CDec(r("settled"))))
         Dim paid = Db.GetDataTable("select rpn_netamt, rpn_cash, rpn_card, rpn_collected from receiptmast where rpc_slno = @p0::int", receipt.Rpc_SlNo).Rows(0)
         Assert.Equal({1500D, 100D, 300D, 400D}, paid.ItemArray.Select(Function(v) CDec(v)))
+        ' Cancelling the visit gives back what its receipt took.
+        Dim cancelled As New ReceiptDTO With {.Rpc_SlNo = receipt.Rpc_SlNo, .Vsc_SlNo = visit.VisitSlNo, .Pt_No = ptNo, .Rpc_Ent = "V", .Rpd_Date = DateTime.Now}
+        Assert.True(New RegistrationBLL().DeletePatientDetails(New List(Of ReceiptDTO), cancelled, New ApplogDto))
+        Assert.Equal({1000D, 200D}, open().Select(Function(r) CDec(r("balance"))))
     End Sub
 
     <Fact>

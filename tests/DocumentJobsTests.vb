@@ -22,16 +22,17 @@ Public Class DocumentJobsTests
         Return answer
     End Function
 
-    ''' <summary>Adds a document row from the footer with a file in its upload control, posted as a browser posts the form.</summary>
-    Private Shared Sub AddWithFile(ByVal browser As Site, ByVal fileName As String)
+    ''' <summary>Adds a document row (of the ID type) from the footer with a file in its upload control, posted as a browser posts the form.</summary>
+    Private Shared Sub AddWithFile(ByVal browser As Site, ByVal fileName As String, Optional ByVal idType As String = "1")
         Dim form = browser.Fields()
+        Dim footer = Regex.Match(browser.Html, "name=""(rptdocuments\$ctl\d+\$)txtCardID""").Groups(1).Value
         form("__EVENTTARGET") = ""
-        form(Footer & "txtCardID") = "P1234567"
-        form(Footer & "dropID") = "1"
-        form(Footer & "imgAdd.x") = "1"
-        form(Footer & "imgAdd.y") = "1"
+        form(footer & "txtCardID") = "P1234567"
+        form(footer & "dropID") = idType
+        form(footer & "imgAdd.x") = "1"
+        form(footer & "imgAdd.y") = "1"
         Dim body = String.Concat(form.Select(Function(f) "--b" & vbCrLf & "Content-Disposition: form-data; name=""" & f.Key & """" & vbCrLf & vbCrLf & f.Value & vbCrLf))
-        body &= "--b" & vbCrLf & "Content-Disposition: form-data; name=""" & Footer & "fileup""; filename=""" & fileName & """" & vbCrLf & vbCrLf & "scan" & vbCrLf & "--b--" & vbCrLf
+        body &= "--b" & vbCrLf & "Content-Disposition: form-data; name=""" & footer & "fileup""; filename=""" & fileName & """" & vbCrLf & vbCrLf & "scan" & vbCrLf & "--b--" & vbCrLf
         browser.Request(Site.Page, body, "multipart/form-data; boundary=b")
     End Sub
 
@@ -85,9 +86,40 @@ Public Class DocumentJobsTests
         Assert.Equal("1234-5678-9012", form(Footer & "txtCardIdItem"))
         browser.PostBack("", New Dictionary(Of String, String) From {{"RptRegistration$ctl01$txtSession", "MORNING"}, {"RptRegistration$ctl01$hidFootSession", "1"},
                          {"RptRegistration$ctl01$hdffootSessionCode", "1"}, {"RptRegistration$ctl01$imgAdd.x", "1"}, {"RptRegistration$ctl01$imgAdd.y", "1"}})
-        browser.PostBack("btnreg")
+        Dim service = "SV-" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        browser.PostBack("btnreg", New Dictionary(Of String, String) From {{"txtservice", service}})
         browser.PostBack("btnadvsav")
         Assert.Contains("ShowError('Information','Visit saved. Receipt No: ", browser.Html)
+        ' The kiosk's address line 2, region and ID number and the service number typed in are stored with the patient.
+        Dim number = browser.Fields()("txtPatientID")
+        Dim stored = New ClassDbFunctions().GetDataTable("select p.ptc_loadd2, p.regioncode, d.ptc_idnumber from patient p join patientidproof d on d.pt_no = p.pt_no where p.pt_no = @p0", number).Rows(0)
+        Assert.Equal({"BUILDING 7", "2", "1234-5678-9012"}, stored.ItemArray.Select(Function(v) v.ToString()))
+        Assert.Contains("value ='" & number & "'", Method(browser, "LoadService", "{""paramData"":{""srvDesc"":""" & service & """,""blCheck"":""N""}}"))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentsAddedWhileRegisteringAreUploadedAndStoredAndAllCanBeRemovedLater()
+        Dim browser = Site.SignedIn()
+        browser.Request(Site.Page & "?Type=R")
+        Dim number = browser.Fields()("txtPatientID")
+        AddWithFile(browser, "front.png")
+        AddWithFile(browser, "back.png", "2")
+        Dim files = {"rptdocuments$ctl01$hidrptfileName", "rptdocuments$ctl02$hidrptfileName"}.Select(Function(f) browser.Fields()(f)).ToList()
+        Assert.All(files, Sub(name) Assert.True(File.Exists(Repo(".run/ftp/PatientDocs/" & number & "/IDCards/" & name)), name))
+        browser.PostBack("btnreg", Patient("DOCS"))
+        browser.PostBack("btnadvsav")
+        Dim stored = Function() New ClassDbFunctions().GetDataTable("select ptc_filename from patientidproof where pt_no = @p0 order by id_code", number).Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()).ToList()
+        Assert.Equal(files, stored())
+        Dim update = Site.SignedIn()
+        update.Request(Site.Page & "?from=Patientsearch&ptno=" & number)
+        For Each document In files
+            update.PostBack("", New Dictionary(Of String, String) From {{Footer & "imgDelete.x", "1"}, {Footer & "imgDelete.y", "1"}})
+        Next
+        Dim ages = Values("txtAgeYears", "35", "txtAgeMonths", "10", "txtAgeDays", "14")
+        update.PostBack("btnreg", ages)
+        update.PostBack("btnadvsav", ages)
+        Assert.Equal("Patient details updated.", Messages(update))
+        Assert.Empty(stored())
     End Sub
 
     <Fact>

@@ -191,17 +191,27 @@ Public Class InsuranceJobsTests
         Assert.Contains("Do you want to settle patient payable amount now?", browser.Html)
     End Sub
 
-    ''' <summary>A new policy entered with a registration that leaves the patient nothing to pay (no co-pay or deductible), so btnreg saves
-    ''' the visit in the same request: the policy is stored as the new patient's and carried by the visit.</summary>
+    ''' <summary>A new policy entered with a registration is stored as the new patient's and carried by the visit and its receipt: when it
+    ''' leaves the patient nothing to pay (no co-pay or deductible) btnreg saves the visit in the same request; when there is a share
+    ''' to collect, the collection dialog's btnadvsav saves it in a later one.</summary>
     <Fact>
     Public Sub NewPolicyEnteredWithTheRegistrationIsStoredWithTheVisit()
-        Dim browser = NewInsuredRegistration()
-        browser.PostBack("btnreg", Values("radio", "rdoCoPayNet", "txtCoPayPer", "0", "txtDedAmtConsult", "0", "txtDeductConsultPer", "0", "txtEmail", "new.policy@example.com"))
-        Assert.Matches("^Visit saved\. Receipt No: OPR\d+", Messages(browser))
-        Dim patient = browser.Fields()("txtPatientID")
-        Dim visit = Open("V")
-        visit.PostBack("btbindinsurancegrid", Values("txtPatientID", patient, "hfPatientID", patient))
-        Assert.Equal("POL-778899", visit.Fields()("grdInsurance$ctl02$hidPolicyNo"))
+        For Each share In {False, True}
+            Dim browser = NewInsuredRegistration()
+            If share Then
+                browser.PostBack("btnreg")
+                Assert.Contains("Do you want to settle patient payable amount now?", browser.Html)
+                browser.PostBack("btnadvsav")
+            Else
+                browser.PostBack("btnreg", Values("radio", "rdoCoPayNet", "txtCoPayPer", "0", "txtDedAmtConsult", "0", "txtDeductConsultPer", "0", "txtEmail", "new.policy@example.com"))
+            End If
+            Assert.Matches("^Visit saved\. Receipt No: OPR\d+", Messages(browser))
+            Dim patient = browser.Fields()("txtPatientID")
+            Assert.NotNull(New ClassDbFunctions().ExecuteScalar("select ins_slno from receiptmast where rpc_slno = @p0::int", browser.Fields()("hdnrpcslno")))
+            Dim visit = Open("V")
+            visit.PostBack("btbindinsurancegrid", Values("txtPatientID", patient, "hfPatientID", patient))
+            Assert.Equal("POL-778899", visit.Fields()("grdInsurance$ctl02$hidPolicyNo"))
+        Next
     End Sub
 
 End Class

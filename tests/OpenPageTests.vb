@@ -38,7 +38,7 @@ Public Class OpenPageTests
     End Sub
 
     <Fact>
-    Public Sub PatientNumbersRunOnInTheirDepartmentShortCode()
+    Public Sub PatientNumberIsShownInTheDepartmentShortCodeWithoutUsingItUp()
         Dim browser = Site.SignedIn()
         browser.Request(Site.Page & "?Type=R")
         Dim code = "T" & Guid.NewGuid().ToString("N").Substring(0, 3).ToUpperInvariant()
@@ -46,7 +46,7 @@ Public Class OpenPageTests
         browser.PostBack("btDoctor", pick)
         Assert.Equal(code & "000001", browser.Fields()("txtPatientID"))
         browser.PostBack("btDoctor", pick)
-        Assert.Equal(code & "000002", browser.Fields()("txtPatientID"))
+        Assert.Equal(code & "000001", browser.Fields()("txtPatientID"))
     End Sub
 
     <Fact>

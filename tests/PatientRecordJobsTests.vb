@@ -78,20 +78,22 @@ Public Class PatientRecordJobsTests
     End Sub
 
     <Fact>
-    Public Sub CancellingARegistrationCancelsThePatient()
-        Dim browser = Site.SignedIn()
-        browser.Request(Site.Page & "?Type=R")
-        AddDoctor(browser)
-        Dim patient = Values("txtFirstName", "TARIQ", "txtSurname", "SALEM", "cmbGender", "M", "txtDOB", "01/01/1990", "txtAgeYears", "36",
-                             "txtAgeMonths", "0", "txtAgeDays", "0", "txtMobile", "0507770001", "txtNationality", "EMIRATI", "hidNationality", "1", "txtAddress1", "JAFLIYA", "chkNAEmail", "on")
-        Save(browser, patient)
-        Dim fields = browser.Fields()
-        browser.Request(Site.Page & "?from=Patientsearch&ptno=" & fields("txtPatientID") & "&rpcslno=" & fields("hdnrpcslno") & "&vscslno=" & fields("hdnvisitslno"))
-        Assert.Equal("TARIQ", browser.Fields()("txtFirstName"))
-        browser.PostBack("btDeletePatient", Values("hdnreason", "test"))
-        Assert.Equal("Cancelled successfully.", Messages(browser))
-        browser.Request(Site.Page & "?from=Patientsearch&ptno=" & fields("txtPatientID"))
-        Assert.Equal("", browser.Fields()("txtFirstName"))
+    Public Sub CancellingARegistrationWithOrWithoutADoctorCancelsThePatient()
+        For Each withDoctor In {True, False}
+            Dim browser = Site.SignedIn()
+            browser.Request(Site.Page & "?Type=R")
+            If withDoctor Then AddDoctor(browser)
+            Dim patient = Values("txtFirstName", "TARIQ", "txtSurname", "SALEM", "cmbGender", "M", "txtDOB", "01/01/1990", "txtAgeYears", "36",
+                                 "txtAgeMonths", "0", "txtAgeDays", "0", "txtMobile", If(withDoctor, "0507770001", "0507770002"), "txtNationality", "EMIRATI", "hidNationality", "1", "txtAddress1", "JAFLIYA", "chkNAEmail", "on")
+            Save(browser, patient)
+            Dim fields = browser.Fields()
+            browser.Request(Site.Page & "?from=Patientsearch&ptno=" & fields("txtPatientID") & "&rpcslno=" & fields("hdnrpcslno") & "&vscslno=" & fields("hdnvisitslno"))
+            Assert.Equal("TARIQ", browser.Fields()("txtFirstName"))
+            browser.PostBack("btDeletePatient", Values("hdnreason", "test"))
+            Assert.Equal("Cancelled successfully.", Messages(browser))
+            browser.Request(Site.Page & "?from=Patientsearch&ptno=" & fields("txtPatientID"))
+            Assert.Equal("", browser.Fields()("txtFirstName"))
+        Next
     End Sub
 
     <Fact>
@@ -109,9 +111,13 @@ Public Class PatientRecordJobsTests
         Dim browser = Site.SignedIn()
         browser.Request(Site.Page & "?Type=V")
         browser.PostBack("btnCloseImgUpload", Values("txtPatientID", "OP900102"))
-        Assert.Matches("<img src=""[^""]*PatientPhoto\\OP900102\.jpg"" id=""imgPhoto""", browser.Html)
+        Dim photo = Regex.Match(browser.Html, "<img src=""([^""]*PatientPhoto\\OP900102\.jpg)"" id=""imgPhoto""").Groups(1).Value
         browser.PostBack("btnCloseImgUpload", Values("txtPatientID", "OP900104"))
         Assert.Contains("<img src=""../Img/nophoto.png"" id=""imgPhoto""", browser.Html)
+        ' Both images are there, at the addresses a browser makes of them (backslashes as slashes, relative to /OP/).
+        For Each image In {photo.Replace("\", "/"), "/Img/nophoto.png"}
+            Assert.StartsWith("image/", New Site().Request(image).ContentType)
+        Next
     End Sub
 
     <Theory>

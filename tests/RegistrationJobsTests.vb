@@ -35,13 +35,6 @@ Public Class RegistrationJobsTests
         browser.PostBack("", Values(Footer(browser) & "imgAdd.x", "1", Footer(browser) & "imgAdd.y", "1"))
     End Sub
 
-    ''' <summary>A new patient's details; the first name is made unique so the page's duplicate-patient prompt stays out of the way.</summary>
-    Private Shared Function Patient(ByVal firstName As String) As Dictionary(Of String, String)
-        If firstName <> "" Then firstName &= " " & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpperInvariant()
-        Return Values("cmbtitle", "1", "txtFirstName", firstName, "txtSurname", "AHMED", "cmbGender", "M", "txtDOB", "01/02/1990", "txtAgeYears", "35",
-                      "txtAgeMonths", "10", "txtAgeDays", "14", "txtAddress1", "AL BARSHA", "txtMobile", "0501112233", "cmbPatientType", "G", "txtEmail", "amal.test@example.com")
-    End Function
-
     ''' <summary>Registers a new patient (with the doctor when given) as the page does: btnreg, then its cash dialog's btnadvsav.</summary>
     Private Shared Function Register(ByVal firstName As String, Optional ByVal doctor() As String = Nothing) As Site
         Dim browser = Opened("?Type=R")
@@ -127,18 +120,39 @@ Public Class RegistrationJobsTests
         browser.PostBack("", Values("RptRegistration$ctl01$imgDelete.x", "1", "RptRegistration$ctl01$imgDelete.y", "1"))
         f = browser.Fields()
         Assert.False(f.ContainsKey("RptRegistration$ctl01$hidDoCode"))
-        Assert.Equal({"100.00", "5.00"}, {f("lblgrossAmt"), f("lbltotaltax")})
+        Assert.Equal({"100.00", "5.00", "105.00"}, {f("lblgrossAmt"), f("lbltotaltax"), f("lbltotAmount")})
     End Sub
 
     <Fact>
-    Public Sub PatientNumbersAreTakenInSequence()
-        Dim first = Opened("?Type=R").Fields()("txtPatientID")
+    Public Sub PatientNumberShownIsTheOneSavedAndOnlyASaveTakesIt()
+        Dim shown = Opened("?Type=R").Fields()("txtPatientID")
         Dim browser = Opened("?Type=R")
-        Dim second = browser.Fields()("txtPatientID")
-        browser.PostBack("btnreg", Patient("SEQ"))
-        Dim third = browser.Fields()("txtPatientID")
-        Assert.All({first, second, third}, Sub(number) Assert.Matches("^OP\d{6}$", number))
-        Assert.True(CInt(first.Substring(2)) < CInt(second.Substring(2)) AndAlso CInt(second.Substring(2)) < CInt(third.Substring(2)), first & " " & second & " " & third)
+        Assert.Equal(shown, browser.Fields()("txtPatientID"))
+        browser.PostBack("btnreg", Patient(""))
+        Dim other = Opened("?Type=R")
+        Assert.Equal({shown, shown}, {browser.Fields()("txtPatientID"), other.Fields()("txtPatientID")})
+        For Each page In {browser, other}
+            page.PostBack("btnreg", Patient("SEQ"))
+            page.PostBack("btnadvsav")
+        Next
+        ' The second save finds the number taken and stores its patient under the next one.
+        Dim nextNumber = shown.Substring(0, 2) & (CInt(shown.Substring(2)) + 1).ToString("000000")
+        Assert.Equal({shown, nextNumber}, {browser.Fields()("txtPatientID"), other.Fields()("txtPatientID")})
+        Assert.Equal(other.Fields()("txtFirstName"), Search(nextNumber).Fields()("txtFirstName"))
+        Assert.Equal(browser.Fields()("txtFirstName"), Search(shown).Fields()("txtFirstName"))
+    End Sub
+
+    <Fact>
+    Public Sub SpecialFeeOfTheSessionIsInTheTotalsAndTheCashAskedAsOnTheReceipt()
+        ' Dr. Rana Said (38): fee 200 and every token's special fee 100, each with 5% tax; the registration fee 100 with 5%.
+        Dim browser = Opened("?Type=R")
+        Choose(browser, {"38", "DR. RANA SAID", "1", "GENERAL MEDICINE"})
+        AddRow(browser)
+        Assert.Equal({"400.00", "20.00", "420.00"}, {"lblgrossAmt", "lbltotaltax", "lbltotAmount"}.Select(Function(f) browser.Fields()(f)))
+        browser.PostBack("btnreg", Patient("RANA"))
+        Assert.Equal("420", browser.Fields()("txtcashPOP"))
+        browser.PostBack("btnadvsav")
+        Assert.Matches("^Visit saved\. Receipt No: OPR\d+, amount 420\.00$", Messages(browser))
     End Sub
 
     <Fact>

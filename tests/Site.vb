@@ -80,7 +80,7 @@ Public Class Site
     End Function
 End Class
 
-''' <summary>What the job tests post and read: form values given in pairs, and the messages the page reported through ShowError.</summary>
+''' <summary>What the job tests post and read: form values given in pairs, a new patient's details, and the messages the page reported through ShowError.</summary>
 Public Module PageForm
     Public Function Values(ByVal ParamArray pairs() As String) As Dictionary(Of String, String)
         Dim result As New Dictionary(Of String, String)
@@ -88,6 +88,13 @@ Public Module PageForm
             result(pairs(i)) = pairs(i + 1)
         Next
         Return result
+    End Function
+
+    ''' <summary>A new patient's details; the first name is made unique so the page's duplicate-patient prompt stays out of the way.</summary>
+    Public Function Patient(ByVal firstName As String) As Dictionary(Of String, String)
+        If firstName <> "" Then firstName &= " " & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpperInvariant()
+        Return Values("cmbtitle", "1", "txtFirstName", firstName, "txtSurname", "AHMED", "cmbGender", "M", "txtDOB", "01/02/1990", "txtAgeYears", "35",
+                      "txtAgeMonths", "10", "txtAgeDays", "14", "txtAddress1", "AL BARSHA", "txtMobile", "0501112233", "cmbPatientType", "G", "txtEmail", "amal.test@example.com")
     End Function
 
     Public Function Messages(ByVal browser As Site) As String

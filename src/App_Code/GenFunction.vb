@@ -8,6 +8,7 @@ Imports System.Web.UI
 ''' The page's shared helpers: client script, the error log, dates, the signed-in session and FTP uploads.
 ''' </summary>
 Public Class GenFunction
+    Private Shared ReadOnly LogLock As New Object
 
     ''' <summary>Registers client script on the page; with addScriptTag it runs once the document is ready.</summary>
     Public Sub RunScript(ByVal page As Page, ByVal script As String, ByVal addScriptTag As Boolean)
@@ -21,7 +22,9 @@ Public Class GenFunction
     Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception, Optional ByVal source As String = "", Optional ByVal detail As String = "")
         Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Logs")
         Directory.CreateDirectory(folder)
-        File.AppendAllText(Path.Combine(folder, "ErrorLog.txt"), DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss") & " " & message & " " & source & " " & detail & vbCrLf & If(ex Is Nothing, "", ex.ToString() & vbCrLf))
+        SyncLock LogLock
+            File.AppendAllText(Path.Combine(folder, "ErrorLog.txt"), DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss") & " " & message & " " & source & " " & detail & vbCrLf & If(ex Is Nothing, "", ex.ToString() & vbCrLf))
+        End SyncLock
     End Sub
 
     ''' <summary>Reads text in the given format into the date; False when it does not fit.</summary>
@@ -33,13 +36,15 @@ Public Class GenFunction
         Return value.ToString(format, CultureInfo.InvariantCulture)
     End Function
 
-    ''' <summary>Sends a request with no signed-in user to the sign-in, which returns to this page.</summary>
-    Public Sub CheckSession()
+    ''' <summary>Sends a request with no signed-in user to the sign-in, which returns to this page, and ends the request
+    ''' without aborting the thread (under Mono an abort that the page catches is at times lost); False then.</summary>
+    Public Function CheckSession() As Boolean
         Dim context As HttpContext = HttpContext.Current
-        If context.Session("UserCode") Is Nothing Then
-            context.Response.Redirect("~/SignIn.ashx?ReturnUrl=" & HttpUtility.UrlEncode(context.Request.RawUrl))
-        End If
-    End Sub
+        If context.Session("UserCode") IsNot Nothing Then Return True
+        context.Response.Redirect("~/SignIn.ashx?ReturnUrl=" & HttpUtility.UrlEncode(context.Request.RawUrl), False)
+        context.ApplicationInstance.CompleteRequest()
+        Return False
+    End Function
 
     Public Function GetClientIPAddress() As String
         Dim request As HttpRequest = HttpContext.Current.Request

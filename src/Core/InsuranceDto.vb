@@ -1,4 +1,5 @@
 Namespace Cylaza.Mediware.CAS.Core
+    <Serializable()>
     Public Class InsuranceDto
         Public Property FromDate As Date
         Public Property IPCoPayPHPer As Decimal

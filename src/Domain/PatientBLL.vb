@@ -7,9 +7,10 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>
         ''' Inserts the patient, or updates the one with its number. A field left unset (Nothing) keeps the stored value;
         ''' the registration and renewal dates and the entering user are kept from the first save. The patient's
-        ''' documents are replaced by the DTO's list when it has any.
+        ''' documents are replaced by the DTO's list. A new patient (newPatientPrefix given: the department short code, ""
+        ''' for the hospital's prefix) takes the next patient number in the same transaction and gets it in PtNo.
         ''' </summary>
-        Public Sub SavePatientRegistration(ByVal patient As PatientDto)
+        Public Sub SavePatientRegistration(ByVal patient As PatientDto, Optional ByVal newPatientPrefix As String = Nothing)
             Dim d = Function(value As Date) If(value = Date.MinValue, Nothing, CObj(value))
             Dim p As PatientDto = patient
             Dim columns() As String = {"pt_no", "ptd_date", "ptd_renw", "ptc_ent", "mh_code", "salutationcode", "firstname", "ptmiddlename",
@@ -42,8 +43,11 @@ Namespace Cylaza.Mediware.CAS.Domain
                 p.vt_code}
             Dim db As New ClassDbFunctions
             db.InTransaction(Sub()
+                                 If newPatientPrefix IsNot Nothing Then
+                                     p.PtNo = New RegistrationBLL().GeneratePatientNo(db, newPatientPrefix)
+                                     values(0) = p.PtNo
+                                 End If
                                  Upsert(db, "patient", columns, values, 4)
-                                 If p.docuuploadlist.Count = 0 Then Return
                                  db.ExecuteNonQuery("DELETE FROM patientidproof WHERE pt_no = @p0", p.PtNo)
                                  For Each document As docuupload In p.docuuploadlist.Where(Function(x) x.ID_CODE <> "")
                                      db.ExecuteNonQuery("INSERT INTO patientidproof (pt_no, id_code, ptc_idnumber, ptc_filename) VALUES (@p0, @p1, @p2, @p3)",

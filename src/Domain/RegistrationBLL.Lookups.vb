@@ -187,11 +187,15 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ''' <summary>Tax code, name, percent and split percent of each OP fee (registration, renewal, advance, special, MLC) of the signed-in hospital.</summary>
         Public Function GetprocedureTaxDetails() As DataTable
-            Dim fees = {"reg", "regren", "adv", "spl", "mlc"}
-            Dim procedures = {"reg", "ren", "adv", "spl", "mlc"}
-            Return dataAccess.GetDataTable("with pt as (select p.pd_code, p.txc_code, p.pdn_taxsplitper, t.txc_desc, t.txn_salper from proceduremast p left join taxmaster t on t.txc_code = p.txc_code) select " &
-                String.Join(", ", fees.Select(Function(f) $"{f}.txc_code as {f}_taxcode, {f}.txc_desc as {If(f = "mlc", "reg_mlcname", f & "_taxname")}, {f}.txn_salper as {f}_taxper, {f}.pdn_taxsplitper as {f}_taxsplitper")) &
-                " from opparameter o" & String.Concat(fees.Select(Function(f, i) $" left join pt {f} on {f}.pd_code = o.{procedures(i)}_pd_code")) & " where o.mh_code = @p0", HttpContext.Current.Session("HoCode"))
+            Return dataAccess.GetDataTable("with pt as (select p.pd_code, p.txc_code, p.pdn_taxsplitper, t.txc_desc, t.txn_salper from proceduremast p left join taxmaster t on t.txc_code = p.txc_code) " &
+                "select reg.txc_code as reg_taxcode, reg.txc_desc as reg_taxname, reg.txn_salper as reg_taxper, reg.pdn_taxsplitper as reg_taxsplitper, " &
+                "regren.txc_code as regren_taxcode, regren.txc_desc as regren_taxname, regren.txn_salper as regren_taxper, regren.pdn_taxsplitper as regren_taxsplitper, " &
+                "adv.txc_code as adv_taxcode, adv.txc_desc as adv_taxname, adv.txn_salper as adv_taxper, adv.pdn_taxsplitper as adv_taxsplitper, " &
+                "spl.txc_code as spl_taxcode, spl.txc_desc as spl_taxname, spl.txn_salper as spl_taxper, spl.pdn_taxsplitper as spl_taxsplitper, " &
+                "mlc.txc_code as mlc_taxcode, mlc.txc_desc as reg_mlcname, mlc.txn_salper as mlc_taxper, mlc.pdn_taxsplitper as mlc_taxsplitper " &
+                "from opparameter o left join pt reg on reg.pd_code = o.reg_pd_code left join pt regren on regren.pd_code = o.ren_pd_code " &
+                "left join pt adv on adv.pd_code = o.adv_pd_code left join pt spl on spl.pd_code = o.spl_pd_code left join pt mlc on mlc.pd_code = o.mlc_pd_code " &
+                "where o.mh_code = @p0", HttpContext.Current.Session("HoCode"))
         End Function
 
         ''' <summary>A referring doctor by name start, hospital and code (each when given).</summary>

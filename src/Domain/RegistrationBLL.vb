@@ -62,10 +62,12 @@ Namespace Cylaza.Mediware.CAS.Domain
                 "where b.apbk_slno = @p1 and b.apbk_localhospitalcode = @p0 and d.rpc_code = @p2", hoCode, bkSlno, feeCode))
         End Function
 
-        ''' <summary>"success" when the visit (or the visit of the receipt) may be cancelled (mode "D"); otherwise the reason.</summary>
+        ''' <summary>"success" when the visit (or the visit of the receipt, or the receipt of a registration without a visit) may be cancelled (mode "D"); otherwise the reason.</summary>
         Public Function CheckForVisit(ByVal visitSlno As String, ByVal rpcSlno As String, ByVal mode As String) As String
             Dim dt = dataAccess.GetDataTable("select v.vsc_cancel, (select count(*) from opvisit o where o.pt_no = v.pt_no and o.vsc_slno <> v.vsc_slno and o.vsd_date > v.vsd_date and o.vsc_cancel = 'N') as later " &
-                "from opvisit v where v.vsc_slno = @p0 or v.rpc_slno = nullif(@p1, '')::integer order by v.vsc_cancel limit 1", visitSlno, rpcSlno)
+                "from opvisit v where v.vsc_slno = @p0 or v.rpc_slno = nullif(@p1, '')::integer union all " &
+                "select r.rpc_cancel, (select count(*) from opvisit o where o.pt_no = r.pt_no and o.vsd_date > r.rpd_date and o.vsc_cancel = 'N') from receiptmast r " &
+                "where r.rpc_slno = nullif(@p1, '')::integer and not exists (select 1 from opvisit w where w.rpc_slno = r.rpc_slno) order by vsc_cancel limit 1", visitSlno, rpcSlno)
             If dt.Rows.Count = 0 Then Return "No visit found."
             If dt.Rows(0)("vsc_cancel").ToString() = "Y" Then Return "Already cancelled."
             If mode = "D" AndAlso CInt(dt.Rows(0)("later")) > 0 Then Return "The patient has later visits. Cannot cancel."
@@ -142,13 +144,15 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return dataAccess.ExecuteScalar("select case when exists (select 1 from opvisit where do_code = @p0 and pt_no = @p1 and mh_code = @p2 and vsc_cancel = 'N') then 'Y' else 'N' end", doCode, ptNo, hoCode).ToString()
         End Function
 
-        ''' <summary>Cancels a registration (Rpc_Ent "N") or visit: its receipt and fee lines, the visit, the registration, and logs it.</summary>
+        ''' <summary>Cancels a registration (Rpc_Ent "N") or visit: its receipt and fee lines (giving back the advances it took), the visit, the registration, and logs it.</summary>
         Public Function DeletePatientDetails(ByVal fees As List(Of ReceiptDTO), ByVal receipt As ReceiptDTO, ByVal log As ApplogDto) As Boolean
             Dim cancelled As Integer = 0
             dataAccess.InTransaction(
                 Sub()
                     cancelled = dataAccess.ExecuteNonQuery("update receiptmast set rpc_cancel = 'Y', rpc_canremarks = @p1, rpc_canuscode = @p2, rpd_candate = @p3 where rpc_slno = nullif(@p0, '')::integer and rpc_cancel = 'N'",
                         receipt.Rpc_SlNo, receipt.Rpc_CanRemark, receipt.Rpc_userRemark, receipt.Rpd_Date)
+                    ' What the cancelled receipt took from the patient's advances is given back to them.
+                    If cancelled > 0 Then dataAccess.ExecuteNonQuery("update advancereceipt a set arn_settledamt = a.arn_settledamt - s.asn_amount from advancesettle s where s.ar_slno = a.ar_slno and s.rpc_slno = nullif(@p0, '')::integer", receipt.Rpc_SlNo)
                     For Each fee In fees
                         dataAccess.ExecuteNonQuery("update receiptdetail set rpc_cancel = 'Y' where rpc_slno = nullif(@p0, '')::integer and rpc_code = @p1 and (@p2 = '' or do_code = @p2)", receipt.Rpc_SlNo, fee.Rpc_Code, If(fee.Do_Code, ""))
                     Next
@@ -164,11 +168,13 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return cancelled > 0
         End Function
 
-        ''' <summary>Takes the next patient number of the signed-in hospital: the department short code (or the hospital prefix)
-        ''' and the next number of that prefix, zero-padded. Pass db to take it inside the caller's transaction.</summary>
+        ''' <summary>The next patient number of the signed-in hospital: the department short code (or the hospital prefix)
+        ''' and the next number of that prefix, zero-padded. Without db it is only shown, not used up; pass db to take it
+        ''' inside the caller's transaction.</summary>
         Public Function GeneratePatientNo(ByVal db As ClassDbFunctions, ByVal dpShortCode As String) As String
             Return If(db, dataAccess).ExecuteScalar("with h as (select coalesce(nullif(@p1, ''), hsc_ptnoprefix) as prefix, hsn_ptnodigits as digits from hospitalsettings where mh_code = @p0), " &
-                "n as (insert into numbersequence as q (nsc_prefix, nsn_last) select prefix, 1 from h on conflict (nsc_prefix) do update set nsn_last = q.nsn_last + 1 returning nsn_last) " &
+                If(db Is Nothing, "n as (select coalesce(max(q.nsn_last), 0) + 1 as nsn_last from h left join numbersequence q on q.nsc_prefix = h.prefix) ",
+                "n as (insert into numbersequence as q (nsc_prefix, nsn_last) select prefix, 1 from h on conflict (nsc_prefix) do update set nsn_last = q.nsn_last + 1 returning nsn_last) ") &
                 "select h.prefix || lpad(n.nsn_last::text, greatest(h.digits, length(n.nsn_last::text)), '0') from h, n", HttpContext.Current.Session("HoCode"), If(dpShortCode, "")).ToString()
         End Function
 

@@ -87,8 +87,9 @@ Partial Class Registration
             If hfmenu.Value = "R" AndAlso hdupdfrom.Value = "" AndAlso New VisitBLL().CheckVisit(_visitDto, doctors) = "" Then
                 Dim patient As PatientDto = GetPatientDto()
                 If patient Is Nothing Then Return False
-                Call New PatientBLL().SavePatientRegistration(patient, hfDPshortcode.Value)
-                Call New PatientBLL().SaveForeigner(patient)
+                Dim patientBll As New PatientBLL
+                patientBll.SavePatientRegistration(patient, hfDPshortcode.Value)
+                patientBll.SaveForeigner(patient)
                 hfPatientID.Value = patient.PtNo
                 _visitDto.PatientNo = patient.PtNo
                 LoadPatient("")

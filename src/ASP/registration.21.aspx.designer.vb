@@ -624,7 +624,7 @@ Partial Public Class op_registration_aspx
         ctrl.TemplateControl = Me
         ctrl.ID = "EIDABtn"
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("class", "NewButton")
-        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("abindex", "150")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("tabindex", "150")
         ctrl.Title = "Import Patient Data from registration card reader"
         CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("style", "padding: 7px; width: 110px; text-decoration: none; color: Black;")
         ctrl.HRef = ""

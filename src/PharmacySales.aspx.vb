@@ -23,7 +23,7 @@ Partial Public Class Registration
             Dim dtLastfee As New DataTable
             Dim dtRegDet As New DataTable
             Dim objRegBLL As New RegistrationBLL
-            Dim strLastVisit As String = ""
+            Dim strLastVisit As String = "0"
             Dim dtLastVisit As DateTime
             Dim datLastFee As DateTime
             dtRegDet = objRegBLL.GetPatientRegistrationDetails()
@@ -128,7 +128,7 @@ Partial Public Class Registration
         Catch ex As Exception
             Dic.Add("success", "Patient not found")
             _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
-            Return Nothing
+            Return Dic
         End Try
     End Function
     Function AttachCard() As Boolean
@@ -179,6 +179,7 @@ Partial Public Class Registration
                         Else
                             spfile.InnerText = "Please Attach a File."
                         End If
+                        Return False
                     End If
 
                 Else
@@ -256,11 +257,12 @@ Partial Public Class Registration
             ftpResponse.Close()
         Catch ex As WebException
             Dim response As FtpWebResponse = ex.Response
-            If response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
+            If response IsNot Nothing AndAlso response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
+                response.Close()
                 Return True
                 'return true, directory may already exist. Not a problem.
             Else
-                response.Close()
+                If response IsNot Nothing Then response.Close()
                 Dim _genfun As GenFunction
                 _genfun = New GenFunction
                 _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
@@ -278,7 +280,7 @@ Partial Public Class Registration
             request.KeepAlive = False
 
             Dim FileInBytes As Byte()
-            Using filestream As New IO.FileStream(SourceFile, FileMode.OpenOrCreate)
+            Using filestream As New IO.FileStream(SourceFile, FileMode.Open)
                 ReDim FileInBytes(CInt(filestream.Length) - 1)
                 filestream.Read(FileInBytes, 0, CInt(filestream.Length))
                 filestream.Flush()
@@ -289,14 +291,16 @@ Partial Public Class Registration
             stream.Write(FileInBytes, 0, FileInBytes.Length)
             stream.Close()
             Dim response As FtpWebResponse = request.GetResponse()
+            response.Close()
             Return True
         Catch ex As WebException
             Dim response As FtpWebResponse = ex.Response
-            If response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
-                Return True
-                'return true, directory may already exist. Not a problem.
-            Else
+            If response IsNot Nothing AndAlso response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
                 response.Close()
+                Return False
+                'return false, the file was not uploaded.
+            Else
+                If response IsNot Nothing Then response.Close()
                 Dim _genfun As GenFunction
                 _genfun = New GenFunction
                 _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
@@ -389,6 +393,7 @@ Partial Public Class Registration
                         Else
                             spfile.InnerText = "Please Attach a File."
                         End If
+                        Return False
                     End If
 
                 Else

@@ -104,7 +104,7 @@ Partial Class Registration
                         End If
                         ' If no registration settings row is returned, renewalPeriod stays empty
                         ' and CInt throws. The rest of the handler is then skipped and the error
-                        ' is only logged.
+                        ' is logged and reported to the user.
                         result1 = _registrationBLL.CheckRenewalOfPatient(PatientrenewalDate, Date.Now, CInt(renewalPeriod), renType)
 
                         ' ReissueFeeBilling is read only when a renewal is due. Otherwise it stays
@@ -224,9 +224,10 @@ Partial Class Registration
             DisableOnEditing("")
 
         Catch ex As Exception
-            ' Errors are only logged, so the page renders with whatever had been loaded before the
-            ' failure.
+            ' Errors are logged and a message is shown, and the page renders with whatever had been
+            ' loaded before the failure.
             _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genfun.RunScript(Me, "ShowError('Warning','Patient details could not be loaded completely. Please try again.');", False)
         End Try
 
     End Sub

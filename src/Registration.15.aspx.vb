@@ -111,7 +111,7 @@ Partial Class Registration
                                     ' The patient id and the stored file name are joined into the
                                     ' FTP path, so each must be a single plain segment. If the
                                     ' name fails, it is cleared and a warning is shown, and the
-                                    ' row is still saved without a file. If the name is empty, no
+                                    ' row is still saved without a new file. If the name is empty, no
                                     ' upload happens.
                                     If hdnFileNameIDCard.Value <> "" AndAlso IsPlainPathSegment(txtPatientID.Value) AndAlso IsPlainPathSegment(hdnFileNameIDCard.Value) Then
                                         Dim settingBLL As New SettingsBLL
@@ -123,11 +123,13 @@ Partial Class Registration
                                         GenFun.RunScript(Me, "ShowError('Warning','Invalid file name');", True)
                                     End If
                                 End If
-                                newdr("fileName") = hdnFileNameIDCard.Value
+                                If hdnFileNameIDCard.Value <> "" OrElse IsDBNull(newdr("fileName")) Then
+                                    newdr("fileName") = hdnFileNameIDCard.Value
+                                End If
 
                                 ' objhosp holds the stored hospital settings only when the upload
                                 ' branch above ran. Otherwise it is the freshly created DTO.
-                                newdr("filePath") = objhosp.FtpImagePath & "/" & filename & txtPatientID.Value & "/IDCards/" & hdnFileNameIDCard.Value
+                                newdr("filePath") = objhosp.FtpImagePath & "/" & filename & txtPatientID.Value & "/IDCards/" & newdr("fileName").ToString()
                                 ' A row found by serial above is already in the table, so only a
                                 ' newly created row is added.
                                 If IDproofTable.Select("Slno='" & CType(ctrl1.FindControl("hidFootItemSlno"), HtmlInputHidden).Value & "'").Count = 0 Then
@@ -333,7 +335,7 @@ Partial Class Registration
             ' Cleared after every command so a file name from this postback is not attached to a
             ' later row.
             hdnFileNameIDCard.Value = ""
-            GenFun.RunScript(Me, "Tabsetting();SetToken();ShowMandatory('" + hfmenu.Value + "');SetDateFormat();", False)
+            GenFun.RunScript(Me, "Tabsetting();SetToken();ShowMandatory('" + HttpUtility.JavaScriptStringEncode(hfmenu.Value) + "');SetDateFormat();", False)
 
             ' Mode "R" disables the referring doctor list and hides the search and edit buttons
             ' and the search message. Every other mode shows them.

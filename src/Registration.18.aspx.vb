@@ -88,7 +88,7 @@ Partial Public Class Registration
                 ' "RU" shows the registration date and runs the back-edit check. "VU" shows the
                 ' renewal date and skips that check.
                 If hdupdfrom.Value = "RU" Then 'Register renewal
-                    txtRegDate.Value = _genFunction.GetDateString(CDate(DtPatientDetails.Rows(0)("PTD_DATE").ToString), "dd/MM/yyyy")
+                    If Not IsDBNull(DtPatientDetails.Rows(0)("PTD_DATE")) Then txtRegDate.Value = _genFunction.GetDateString(CDate(DtPatientDetails.Rows(0)("PTD_DATE").ToString), "dd/MM/yyyy")
 
                     If Not IsDBNull(DtPatientDetails.Rows(0)("PTD_DATE")) Then
                         If stredit = "D" Then
@@ -478,7 +478,7 @@ Partial Public Class Registration
                 hdnrefhoname.Value = IIf(IsDBNull(DtPatientDetails.Rows(0)("REFFROM")), "", DtPatientDetails.Rows(0)("REFFROM"))
 
             End If
-            chkforeigner.Checked = IIf(DtPatientDetails.Rows(0)("FOREIGNER").ToString = "Y", True, False)
+            If DtPatientDetails.Rows.Count > 0 Then chkforeigner.Checked = IIf(DtPatientDetails.Rows(0)("FOREIGNER").ToString = "Y", True, False)
 
             If (hfPatientID.Value <> "") Then
                 ' The passport lookup replaces DtPatientDetails, so the patient row can no longer

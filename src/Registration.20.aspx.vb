@@ -200,7 +200,7 @@ Partial Public Class Registration
             ' A blank amount becomes "0.00". Non-numeric text throws, and the method returns
             ' Nothing.
             ptDTO.ptnRegFee = FormatNumber(IIf(Not (txtRegRenewalAmt.Value = ""), txtRegRenewalAmt.Value, 0), 2)
-            ptDTO.guardRecode = txtPin.Value
+            ptDTO.guardRecode = hidGuardRelation.Value
             ptDTO.PtNo = txtPatientID.Value
             ' A missing session value throws here, and the method returns Nothing.
             ptDTO.UserCode = Session("UserCode").ToString()
@@ -367,7 +367,7 @@ Partial Public Class Registration
 
             ' The extra condition keeps only policies whose IND_PTO is at or after SYSDATE, that
             ' is, not yet expired.
-            dtIns = PAssessmentbizClass.GetInsurenceDetails(txtPatientID.Value, "   AND PATINSURANCE.IND_PTO >= SYSDATE ", "")
+            dtIns = PAssessmentbizClass.GetInsurenceDetails(_sPatientID, "   AND PATINSURANCE.IND_PTO >= SYSDATE ", "")
 
             ' A missing or empty table shows the "not found" message instead of an empty grid.
             If Not IsNothing(dtIns) AndAlso dtIns.Rows.Count > 0 Then

@@ -79,10 +79,10 @@ Partial Class Registration
                 If Not (patcodefrDocId = "") Then
                     ObjPatientDTO.Rpc_PtCode = dtpatco.Rows(0).Item("PTC_CODE").ToString
                     dtpaycode = RegBll.GetPatientTypeCode(dtpatco.Rows(0).Item("PTC_CODE").ToString)
-                    If dtvisit.Rows.Count > 0 Then
-                        Dim typecode As String = dtpatco.Rows("PTC_TYPE").ToString
+                    If dtpaycode.Rows.Count > 0 Then
+                        Dim typecode As String = dtpaycode.Rows(0).Item("PTC_TYPE").ToString
                         If Not (typecode = "") Then
-                            ObjPatientDTO.Rpc_Type = dtpaycode.Rows("PTC_TYPE").ToString
+                            ObjPatientDTO.Rpc_Type = dtpaycode.Rows(0).Item("PTC_TYPE").ToString
                         End If
                     Else
                         ObjPatientDTO.Rpc_Type = ""

@@ -88,7 +88,7 @@ Partial Class Registration
                 Return False
             End If
 
-            If IValidFrom > iValidTo Or iValidTo < Now Or IValidFrom > Now Then
+            If IValidFrom > iValidTo Or iValidTo < Today Or IValidFrom > Now Then
                 RunScript("ShowError('Warning','Policy is not covered');")
                 hdntabid.Value = "fourth"
                 txtInsuValidFrom.Focus()
@@ -116,7 +116,7 @@ Partial Class Registration
                 End If
             End If
             If txtInsuValidFromtop.Value <> "" And txtInsuValidTotop.Value <> "" Then
-                If (ibValidFrom.ToString.Trim.Count > 0 Or ibValidTo.ToString.Trim.Count > 0) And (ibValidFrom > ibValidTo Or ibValidTo < Now Or ibValidFrom > Now) Then
+                If (ibValidFrom.ToString.Trim.Count > 0 Or ibValidTo.ToString.Trim.Count > 0) And (ibValidFrom > ibValidTo Or ibValidTo < Today Or ibValidFrom > Now) Then
                     RunScript("ShowError('Warning','Topup policy is not covered');")
                     hdntabid.Value = "fourth"
                     txtInsuValidFromtop.Focus()
@@ -295,7 +295,7 @@ Partial Class Registration
 
     Public Function IsEmail(ByVal email As String) As Boolean
         Static rx As Regex = _
-                    New Regex("^[_a-z0-9-]+(.[a-z0-9-]+)@[a-z0-9-]+(.[a-z0-9-]+)*(.[a-z]{2,4})$")
+                    New Regex("^[_a-z0-9+-]+(\.[_a-z0-9+-]+)*@[a-z0-9-]+(\.[a-z0-9-]+)*(\.[a-z]{2,})$", RegexOptions.IgnoreCase)
         Return rx.IsMatch(email)
     End Function
 End Class

@@ -206,7 +206,7 @@ Partial Public Class Registration
             _PatientDto.PtPinCode = Me.txtPin.Value
             _PatientDto.ptnTotal = FormatNumber(IIf(hidTotPayable.Value = "", "0", hidTotPayable.Value), 2)
             _PatientDto.ptnRegFee = FormatNumber(IIf(Me.txtRegRenewalAmt.Value = "", "0", Me.txtRegRenewalAmt.Value), 2)
-            _PatientDto.guardRecode = Me.txtPin.Value
+            _PatientDto.guardRecode = Me.hidGuardRelation.Value
             _PatientDto.PtNo = txtPatientID.Value
             _PatientDto.UserCode = Session("UserCode").ToString()
             If chkforeigner.Checked Then
@@ -244,7 +244,7 @@ Partial Public Class Registration
             _PatientDto.Ptc_Type = cmbPaymentType.SelectedValue
             hfPatientID.Value = _PatientDto.PtNo
 
-            _PatientDto.ptnRegFee = Me.txtRegRenewalAmt.Value
+            _PatientDto.ptnRegFee = FormatNumber(IIf(Me.txtRegRenewalAmt.Value = "", "0", Me.txtRegRenewalAmt.Value), 2)
             _PatientDto.HospitalCode = Me.hfmhcode.Value
 
             If RptRegistration.Items.Count > 0 Then

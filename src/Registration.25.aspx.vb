@@ -91,7 +91,7 @@ Partial Class Registration
                 End If
                 'MLC Value Added
                 If chkMLCForPatient.Checked = True Then
-                    Nettotal = CDbl(Nettotal) + Convert.ToDouble(Convert.ToDecimal(IIf(txtMLCAmount.Value <> "", txtMLCAmount.Value, "0"))) - Convert.ToDouble(Convert.ToDecimal(IIf(txtregdisc.Value <> "", txtregdisc.Value, "0")))
+                    Nettotal = CDbl(Nettotal) + Convert.ToDouble(Convert.ToDecimal(IIf(txtMLCAmount.Value <> "", txtMLCAmount.Value, "0")))
                 End If
 
                 lblTotPayable.Value = Nettotal

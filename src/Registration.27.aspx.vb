@@ -169,13 +169,13 @@ Partial Class Registration
                     End If
                 Else
                     ' The visit date is blank here, so the receipt date is shown instead. The
-                    ' limit check that follows is the same as the one above.
+                    ' limit check that follows uses the receipt date as well.
                     txtRegDate.Value = genfun.GetDateString(receiptdetailsdt.Rows(0).Item("RPD_DATE"), "dd/MM/yyyy")
 
                     If hdupdfrom.Value = "VU" Then
                         If backdmode = "D" Then
                             If backd > 0 Then
-                                If System.DateTime.Now.AddDays(-backd) >= receiptdetailsdt.Rows(0).Item("Vsd_Date") Then
+                                If System.DateTime.Now.AddDays(-backd) >= receiptdetailsdt.Rows(0).Item("RPD_DATE") Then
                                     If backd = 1 Then
                                         genfun.RunScript(Me, "ShowError('Warning','Cannot edit/delete visit saved before " & backd & " day');", True)
                                     Else
@@ -186,7 +186,7 @@ Partial Class Registration
                             End If
                         Else
                             If backd > 0 Then
-                                If System.DateTime.Now.AddHours(-backd) >= receiptdetailsdt.Rows(0).Item("Vsd_Date") Then
+                                If System.DateTime.Now.AddHours(-backd) >= receiptdetailsdt.Rows(0).Item("RPD_DATE") Then
                                     If backd = 1 Then
                                         genfun.RunScript(Me, "ShowError('Warning','Cannot edit/delete visit saved before " & backd & " hour');", True)
                                     Else
@@ -241,11 +241,11 @@ Partial Class Registration
                 lblTotPayable.Value = FormatNumber(receiptdetailsdt.Rows(0).Item("totnetamount").ToString, CInt(decimalCount), TriState.UseDefault, TriState.UseDefault, TriState.False)
                 hidTotPayable.Value = FormatNumber(receiptdetailsdt.Rows(0).Item("totnetamount").ToString, CInt(decimalCount), TriState.UseDefault, TriState.UseDefault, TriState.False)
                 ' Grouping was turned off in lblTotPayable so Convert.ToDecimal can parse it.
-                ' Blank or non-numeric text throws here and ends the load through the Catch. At
-                ' this point lbltotaltax still holds its earlier value, because MASTTOTTAX is
-                ' copied into it only further down. TOGROSSAMT replaces this sum when it is not
+                ' Blank or non-numeric text throws here and ends the load through the Catch. The
+                ' tax is read from MASTTOTTAX directly, because it is copied into lbltotaltax
+                ' only further down. TOGROSSAMT replaces this sum when it is not
                 ' "0".
-                lbltotAmount.Value = Convert.ToDecimal(lblTotPayable.Value) + Convert.ToDecimal(lbltotaltax.Value)
+                lbltotAmount.Value = Convert.ToDecimal(lblTotPayable.Value) + Convert.ToDecimal(Val(receiptdetailsdt.Rows(0).Item("MASTTOTTAX").ToString))
                 ' The test is on the text "0". A zero stored as "0.00" is still copied, while an
                 ' exact "0" leaves the field's earlier value in place.
                 If receiptdetailsdt.Rows(0).Item("TOTDISCAMT").ToString <> "0" Then
@@ -428,7 +428,7 @@ Partial Class Registration
                             Else
                                 hidRegtxcode.Value = ""
                             End If
-                            hidRegtaxper.Value = receiptdetailsdt.Rows(i).Item("DETLTAXPER")
+                            hidRegtaxper.Value = receiptdetailsdt.Rows(i).Item("DETLTAXPER").ToString
                             hidRegTaxAmount.Value = receiptdetailsdt.Rows(i).Item("DETLTOTTAX").ToString
                         ElseIf receiptdetailsdt.Rows(i).Item("RPC_CODE").ToString = "ML" Then
                             If Not IsDBNull(receiptdetailsdt.Rows(i).Item("DETLTAXCODE")) Then
@@ -436,7 +436,7 @@ Partial Class Registration
                             Else
                                 hidMlctxcode.Value = ""
                             End If
-                            hidMlctaxper.Value = receiptdetailsdt.Rows(i).Item("DETLTAXPER")
+                            hidMlctaxper.Value = receiptdetailsdt.Rows(i).Item("DETLTAXPER").ToString
                             hidMlcTaxAmount.Value = receiptdetailsdt.Rows(i).Item("DETLTOTTAX").ToString
 
                         ElseIf receiptdetailsdt.Rows(i).Item("RPC_CODE").ToString = "AD" Then
@@ -446,7 +446,7 @@ Partial Class Registration
                                 hidAdvtxcode.Value = ""
                             End If
 
-                            hidAdvtaxper.Value = receiptdetailsdt.Rows(i).Item("DETLTAXPER")
+                            hidAdvtaxper.Value = receiptdetailsdt.Rows(i).Item("DETLTAXPER").ToString
                             _Dtprow("AdvTaxAmt") = receiptdetailsdt.Rows(i).Item("DETLTOTTAX").ToString
                         ElseIf receiptdetailsdt.Rows(i).Item("RPC_CODE").ToString = "SP" Then
                             If Not IsDBNull(receiptdetailsdt.Rows(i).Item("DETLTAXCODE")) Then
@@ -455,7 +455,7 @@ Partial Class Registration
                                 hidSpltxcode.Value = ""
                             End If
 
-                            hidSpltaxper.Value = receiptdetailsdt.Rows(i).Item("DETLTAXPER")
+                            hidSpltaxper.Value = receiptdetailsdt.Rows(i).Item("DETLTAXPER").ToString
                             _Dtprow("SplTaxAmt") = receiptdetailsdt.Rows(i).Item("DETLTOTTAX").ToString
                         End If
                     Else

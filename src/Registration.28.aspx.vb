@@ -53,11 +53,16 @@ Partial Class Registration
                     token = token + 1
                     dtBlock = _visitBL.CheckTokenBlock(docdate, docode, sessioncode, token, "", mhcode)
                 Loop
-                ' This runs after the block loop, so a number reached by stepping past a duplicate
-                ' is not checked against the block list again.
+                ' This runs after the block loop, and a number reached by stepping past a duplicate
+                ' is checked against the block list again.
                 dt = _regBL.CheckTokenDuplicate(docdate, docode, sessioncode, token, txtPatientID.Value, mhcode)
                 Do While dt.Rows(0)("TokenStatus").ToString = "Y"
                     token = token + 1
+                    dtBlock = _visitBL.CheckTokenBlock(docdate, docode, sessioncode, token, "", mhcode)
+                    Do While dtBlock.Rows(0)("TokenStatus").ToString = "Y"
+                        token = token + 1
+                        dtBlock = _visitBL.CheckTokenBlock(docdate, docode, sessioncode, token, "", mhcode)
+                    Loop
                     dt = _regBL.CheckTokenDuplicate(docdate, docode, sessioncode, token, txtPatientID.Value, mhcode)
                 Loop
             End If
@@ -261,7 +266,7 @@ Partial Class Registration
                 txtRemarks.Value = dtRegistration.Rows(0)("VSC_USERREMARKS").ToString
 
                 Dim scheme_code As String = dtRegistration.Rows(0)("SC_CODE").ToString().Trim
-                If scheme_code <> "" Or scheme_code <> "Nothing" Then
+                If scheme_code <> "" AndAlso scheme_code <> "Nothing" Then
                     hidSchemeCode.Value = dtRegistration.Rows(0)("SC_CODE").ToString().Trim
                 End If
 
@@ -391,7 +396,7 @@ Partial Class Registration
 
                 ' This only warns, and the row is still built with this doctor.
                 If GetNonConsultingDays(_Dtprow("DoCode"), Session("HoCode")) = True Then
-                    genFun.RunScript(Me, "Tabsetting();SetToken();ShowMandatory('" & hfmenu.Value & "');", False)
+                    genFun.RunScript(Me, "Tabsetting();SetToken();ShowMandatory('" & HttpUtility.JavaScriptStringEncode(hfmenu.Value) & "');", False)
                     genFun.RunScript(Me, "ShowError('Warning','Doctor has no consulting days');", False)
                 End If
 

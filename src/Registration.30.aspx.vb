@@ -273,11 +273,13 @@ Partial Class Registration
 
                                 End If
 
+                                GrosscopayAftDed = 0
                                 If NewcopayPer > 0 And DInewC > 0 And DInewC - DedAmt1 > 0 Then
                                     GrosscopayAftDed = (DInewC - DedAmt1) * (NewcopayPer / 100)
                                 End If
                                 DiscountAftercopayPer = (DInewC - (GrosscopayAftDed + DedAmt1))
                                 netDiscount = Convert.ToDecimal(IIf(odr.Item("DisPerc") = "", "0", odr.Item("DisPerc")))
+                                DisAmt = 0
                                 If netDiscount > 0 And DiscountAftercopayPer > 0 Then
                                     Denominator = (DiscountAftercopayPer * (netDiscount / 100))
                                     DisAmt = Denominator
@@ -332,11 +334,13 @@ Partial Class Registration
 
                                     End If
 
+                                    CopayAftDed = 0
                                     If NewcopayPer > 0 And DedConsFee1 > 0 And DedConsFee1 - DedAmt1 > 0 Then
                                         CopayAftDed = (DedConsFee1 - DedAmt1) * (NewcopayPer / 100)
                                     End If
                                     Discount = (DedConsFee1 - (CopayAftDed + DedAmt1))
                                     DisPer = Convert.ToDecimal(IIf(odr.Item("DisPerc") = "", "0", odr.Item("DisPerc")))
+                                    DisAmt = 0
                                     If DisPer > 0 And Discount > 0 Then
                                         DisAmt = (Discount * (DisPer / 100))
                                         odr.Item("DisAmount") = FormatNumber(DisAmt, Convert.ToInt32(decimalCount), , , TriState.False)
@@ -371,7 +375,7 @@ Partial Class Registration
                         odr.Item("condccode") = ""
                     End If
 
-                    Amt = (Convert.ToDecimal(fees(0)) - DisAmt)
+                    Amt = (Convert.ToDecimal(IIf(fees(0) = "", "0", fees(0))) - DisAmt)
                     odr.Item("Amount") = Amt + Convert.ToDecimal(IIf(IsDBNull(odr.Item("AdvFee")), "0", odr.Item("AdvFee"))) + _
                         Convert.ToDecimal(IIf(IsDBNull(odr.Item("SpecialFee")), "0", odr.Item("SpecialFee")))
                     rptview = Val(odr.Item("Amount"))
@@ -548,7 +552,7 @@ Partial Class Registration
             GetAmount()
             LoadRights()
             Gendfunc.RunScript(Me, "calculate();", False)
-            Gendfunc.RunScript(Me, "SetDateFormat();Tabsetting();SetToken();" + "ShowMandatory('" + hfmenu.Value + "')" + ";", False)
+            Gendfunc.RunScript(Me, "SetDateFormat();Tabsetting();SetToken();" + "ShowMandatory('" + HttpUtility.JavaScriptStringEncode(hfmenu.Value) + "')" + ";", False)
         Catch ex As Exception
             Gendfunc.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try

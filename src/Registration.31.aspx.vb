@@ -37,8 +37,8 @@ Partial Class Registration
             Dim _genfun As GenFunction
             Dim Res As FtpWebResponse = CType(ex.Response, FtpWebResponse)
 
-            Res.Close()
-            If Res.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
+            If Res IsNot Nothing Then Res.Close()
+            If Res IsNot Nothing AndAlso Res.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
                 If InStr(Res.StatusDescription, "The system cannot find the path specified", CompareMethod.Binary) > 0 OrElse InStr(Res.StatusDescription, "No such file or directory", CompareMethod.Binary) > 0 Then
                     If Me.FolderCreateID(patientfolder, userName, pass, ftpPath, patientfolder) Then
                         If Me.FolderCreateID(folder_name, userName, pass, ftpPath, patientfolder) Then
@@ -51,9 +51,10 @@ Partial Class Registration
                     Return True
                 End If
             End If
-            Res.Close()
+            If Res IsNot Nothing Then Res.Close()
             _genfun = New GenFunction
             _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            If Res Is Nothing Then Return False
         End Try
 
         Return True
@@ -237,10 +238,11 @@ Partial Class Registration
         Catch ex As System.Net.WebException
             Dim _genfun As GenFunction
             Dim Res As FtpWebResponse = CType(ex.Response, FtpWebResponse)
-            If Res.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
+            If Res IsNot Nothing AndAlso Res.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
+                Res.Close()
                 Return True
             End If
-            Res.Close()
+            If Res IsNot Nothing Then Res.Close()
             _genfun = New GenFunction
             _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
@@ -266,10 +268,12 @@ Partial Class Registration
                 sourceStream.Close()
             End Using
             request.ContentLength = fileContents.Length
-            Dim requestStream As Stream = request.GetRequestStream()
-            requestStream.Write(fileContents, 0, fileContents.Length)
-            requestStream.Close()
+            Using requestStream As Stream = request.GetRequestStream()
+                requestStream.Write(fileContents, 0, fileContents.Length)
+                requestStream.Close()
+            End Using
             Dim response As FtpWebResponse = CType(request.GetResponse(), FtpWebResponse)
+            response.Close()
             Return True
         Catch ex As WebException
 
@@ -288,6 +292,7 @@ Partial Class Registration
             request.Method = WebRequestMethods.Ftp.DeleteFile
             request.Credentials = New NetworkCredential(UserName, Password)
             Dim Res As FtpWebResponse = CType(request.GetResponse(), FtpWebResponse)
+            Res.Close()
             ' File is deleted 
             If Res.StatusCode = FtpStatusCode.FileActionOK Then
                 Return True
@@ -361,6 +366,7 @@ Partial Class Registration
             _codDtls.Add("success", "No Doctor details found..")
 
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            Return _codDtls
         End Try
     End Function
 

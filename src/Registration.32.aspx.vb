@@ -129,7 +129,7 @@ Partial Public Class Registration
 
                     For i As Integer = 0 To RptRegistration.Items.Count - 1
                         '=========================For Fee Value============================================
-                        If Convert.ToDecimal(CType(.Items(i).FindControl("hidConsultFee"), System.Web.UI.HtmlControls.HtmlInputHidden).Value) > 0 Then
+                        If Val(CType(.Items(i).FindControl("hidConsultFee"), System.Web.UI.HtmlControls.HtmlInputHidden).Value) > 0 Then
                             If hidNewIns.Value = "Y" Then
                                 PdCode = con_pd_code
                             Else
@@ -138,7 +138,7 @@ Partial Public Class Registration
                             Dim ConsultFee As Double = 0
                             Dim Disval As Double = 0
                             Dim NetVal As Double = 0
-                            Dim CoPayValue As Decimal
+                            Dim CoPayValue As Decimal = 0
                             Dim Dedval As Decimal = 0
                             Dim DedPer As Decimal
                             Dim CoPerPer As Decimal = 0
@@ -252,7 +252,7 @@ Partial Public Class Registration
                                         copverlpdcode = Tot1 - (CoPayValue + Dedval)
                                         copverlpdcode1 = Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidconsultfeedisp"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidconsultfeedisp"), System.Web.UI.HtmlControls.HtmlInputHidden).Value))
                                         copverPer = Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidconsultfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidconsultfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value))
-                                        If copverlpdcode1 = 0 And copverPer > 0 Then
+                                        If copverlpdcode1 = 0 Then
                                             Disval = Convert.ToDouble(Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidconsultfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidconsultfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)))
                                             If ConsultFee > 0 Then
                                                 '=========================Net Value==============================================
@@ -262,7 +262,7 @@ Partial Public Class Registration
                                                 NetVal = 0
                                             End If
                                         ElseIf copverlpdcode1 > 0 Then
-                                            copverPer = (copverlpdcode * (copverlpdcode1 / 100))
+                                            Disval = (copverlpdcode * (copverlpdcode1 / 100))
                                             If ConsultFee > 0 Then
                                                 '=========================Net Value==============================================
                                                 NetVal = ConsultFee - Disval
@@ -300,7 +300,7 @@ Partial Public Class Registration
 
                                     If blnSelected Then
                                         Dim DedAmt As Decimal = 0
-                                        Dim CoPayVal As Decimal
+                                        Dim CoPayVal As Decimal = 0
                                         Dim StrCaseType As String
 
                                         chkexlu = True
@@ -385,7 +385,7 @@ Partial Public Class Registration
                                             Dim copverlpdcode1 As Decimal = Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidconsultfeedisp"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidconsultfeedisp"), System.Web.UI.HtmlControls.HtmlInputHidden).Value))
                                             Dim copverPer As Decimal = Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidconsultfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidconsultfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value))
 
-                                            If copverlpdcode1 = 0 And copverPer > 0 Then
+                                            If copverlpdcode1 = 0 Then
 
                                                 Disval = Convert.ToDouble(Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidconsultfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidconsultfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)))
                                                 If ConsultFee > 0 Then
@@ -443,7 +443,7 @@ Partial Public Class Registration
                             End If
                             Dim NetVal As Double = 0
 
-                            NetVal = Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidAdvFee"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidAdvFee"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)) + Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidrptadvfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidrptadvfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value))
+                            NetVal = Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidAdvFee"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidAdvFee"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)) - Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidrptadvfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidrptadvfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value))
 
                             ExcludedStatus = GetExcludedStatus(PdCode)
 
@@ -463,7 +463,7 @@ Partial Public Class Registration
                             Dim NetVal As Double = 0
 
                             '=========================Get Special Fee=========================================
-                            NetVal = Convert.ToDecimal(CType(.Items(i).FindControl("hidSpecialFee"), System.Web.UI.HtmlControls.HtmlInputHidden).Value) + Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidrptsplfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidrptsplfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value))
+                            NetVal = Convert.ToDecimal(CType(.Items(i).FindControl("hidSpecialFee"), System.Web.UI.HtmlControls.HtmlInputHidden).Value) - Convert.ToDecimal(IIf(CType(.Items(i).FindControl("hidrptsplfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "", "0", CType(.Items(i).FindControl("hidrptsplfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value))
                             '=================================================================================
 
                             ExcludedStatus = GetExcludedStatus(PdCode)

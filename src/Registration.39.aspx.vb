@@ -69,13 +69,15 @@ Partial Public Class Registration
                     hidNationality.Value = dtkRegPatients.Rows(0)("NC_CODE").ToString()
                     ' An empty sex on the kiosk row is taken from the salutation's SAC_SEX. This
                     ' must stay after cmbtitle is set, and it reads the first salutation row
-                    ' without checking the count.
+                    ' only when one is returned.
                     If dtkRegPatients.Rows(0)("PRC_SEX").ToString() = "" Then
                         Dim dtGender As New DataTable
                         Dim strGender As String = ""
                         dtGender = kRegbll.GetSalutationForRegistration(cmbtitle.SelectedValue)
-                        strGender = dtGender.Rows(0)("SAC_SEX").ToString()
-                        cmbGender.SelectedValue = strGender
+                        If dtGender IsNot Nothing AndAlso dtGender.Rows.Count > 0 Then
+                            strGender = dtGender.Rows(0)("SAC_SEX").ToString()
+                            cmbGender.SelectedValue = strGender
+                        End If
                     Else
                         cmbGender.SelectedValue = dtkRegPatients.Rows(0)("PRC_SEX").ToString()
                     End If
@@ -194,8 +196,8 @@ Partial Public Class Registration
                 ' kiosk registration.
                 If hdnbkslno.Value <> "" Then
 
-                Else
-                    ' Reads dtkRegPatients.Rows(0) without the row check used above.
+                ElseIf dtkRegPatients IsNot Nothing AndAlso dtkRegPatients.Rows.Count > 0 Then
+                    ' Reads dtkRegPatients.Rows(0) only when a kiosk row was found.
                     With RptRegistration.Controls(RptRegistration.Controls.Count - 1).Controls(0)
                         CType(.FindControl("txtdepartment"), HtmlInputText).Value = dtkRegPatients.Rows(0)("DPC_DESC").ToString()
                         CType(.FindControl("hdndpcode"), HtmlInputHidden).Value = dtkRegPatients.Rows(0)("DP_CODE").ToString()
@@ -216,7 +218,7 @@ Partial Public Class Registration
 
                 objGenFun.RunScript(Me, "calculate();", False)
                 objGenFun.RunScript(Me, "$('#divKioskReg').css('display', 'none');", True)
-                objGenFun.RunScript(Me, "ShowMandatory('" & hfmenu.Value & "');", False)
+                objGenFun.RunScript(Me, "ShowMandatory('" & HttpUtility.JavaScriptStringEncode(hfmenu.Value) & "');", False)
                 ' The reference doctor box is cleared and disabled unless cross consultation is
                 ' both checked and visible.
                 If chkcrosscnsltn.Checked = True And chkcrosscnsltn.Visible = True Then
@@ -245,7 +247,7 @@ Partial Public Class Registration
 
     ''' <summary>
     ''' The dictionary must hold the keys Searchdate, AppBookSlno, RegDate and patName. A missing
-    ''' key throws, and the method then returns Nothing rather than the failure entry added in the
+    ''' key throws, and the method then returns the failure entry added in the
     ''' catch.
     ''' </summary>
     <WebMethod()>
@@ -341,7 +343,7 @@ Partial Public Class Registration
         Catch ex As Exception
             retData.Add("success", "No registrations from KIOSK")
             _genfun.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
-            Return Nothing
+            Return retData
         End Try
     End Function
 
@@ -376,16 +378,16 @@ Partial Public Class Registration
                             ' and an AM/PM marker.
                             strHtmlBuilder.AppendLine("<td class='TAL W2'>" & _genfun.GetDateString(dtDischargeDetails.Rows(i).Item("Ipd_Date"), "dd/MM/yyyy hh:mm:ss tt") & "</td>")
                         Else
-                            ' The doubled quote in the VB literal writes a single " character into
-                            ' the empty cell.
-                            strHtmlBuilder.AppendLine("<td class='TAL W2'>""</td>")
+                            ' No date leaves the cell
+                            ' empty.
+                            strHtmlBuilder.AppendLine("<td class='TAL W2'></td>")
                         End If
                         strIpDischargeDt = IIf(IsDBNull(dtDischargeDetails.Rows(i).Item("Ipd_Disc")), "", dtDischargeDetails.Rows(i).Item("Ipd_Disc"))
                         If strIpDischargeDt <> "" Then
                             _genfun.ConvertToDate(strIpDischargeDt, dIpDischarge, "dd/MM/yyyy")
                             strHtmlBuilder.AppendLine("<td class='TAL W2'>" & _genfun.GetDateString(dtDischargeDetails.Rows(i).Item("Ipd_Disc"), "dd/MM/yyyy hh:mm:ss tt") & "</td>")
                         Else
-                            strHtmlBuilder.AppendLine("<td class='TAL W2'>""</td>")
+                            strHtmlBuilder.AppendLine("<td class='TAL W2'></td>")
                         End If
                         ' A non-empty doctor name is shown in upper case and HTML-encoded.
                         strHtmlBuilder.AppendLine("<td class='TAL W2'>" & HttpUtility.HtmlEncode(IIf(dtDischargeDetails.Rows(i).Item("Doc_Name").ToString() <> "", dtDischargeDetails.Rows(i).Item("Doc_Name").ToString().ToUpper(), "").ToString()) & "</td>")
@@ -403,7 +405,7 @@ Partial Public Class Registration
         Catch ex As Exception
             retData.Add("success", "No discharge details found..")
             _genfun.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
-            Return Nothing
+            Return retData
         End Try
     End Function
 

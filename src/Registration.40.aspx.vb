@@ -182,14 +182,6 @@ Partial Public Class Registration
                         dtrow("Advance") = FormatNumber(0, System.Convert.ToInt32(decimalCount), , , TriState.False)
 
                     End If
-                Else
-                    If Amt_balance >= totNet Then
-
-                        dtrow("Advance") = FormatNumber(totNet, System.Convert.ToInt32(decimalCount), , , TriState.False)
-                        balance = balance + totNet
-                        TotalSettled = TotalSettled + totNet
-                        totNet = (cashTotNet - balance)
-                    End If
                 End If
 
                 dt_Advance.Rows.Add(dtrow)

@@ -171,7 +171,7 @@ Partial Class Registration
                                 Dim dtNow As DateTime
                                 Dim res As Boolean
                                 dtNow = Convert.ToDateTime(hfDocDate.Value)
-                                res = DateTime.TryParseExact(dtNow.ToString("dd/MM/yyyy", CultureInfo.InstalledUICulture), "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.AdjustToUniversal, dtNow)
+                                res = DateTime.TryParseExact(dtNow.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.AdjustToUniversal, dtNow)
                                 token = GenerateToken(dtNow, hfDoCode.Value, hfSessionCode.Value, hfmhcode.Value)
                             End If
 
@@ -189,7 +189,7 @@ Partial Class Registration
                             dr("Amount") = CType(rptitem.Items(i).FindControl("hidAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
 
                             amtVal = Val(CType(rptitem.Items(i).FindControl("hidAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
-                            Dim temp As Double = CType(rptitem.Items(i).FindControl("hidAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            Dim temp As Double = Val(CType(rptitem.Items(i).FindControl("hidAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
                             dr("DisPerc") = CType(rptitem.Items(i).FindControl("hidDisPerc"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("DisAmount") = CType(rptitem.Items(i).FindControl("hidDisAmt"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("pd_code") = CType(rptitem.Items(i).FindControl("hidpd_code"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
@@ -272,7 +272,7 @@ Partial Class Registration
                         Dim dtNow As DateTime
                         Dim res As Boolean
                         dtNow = Convert.ToDateTime(hfDocDate.Value)
-                        res = DateTime.TryParseExact(dtNow.ToString("dd/MM/yyyy", CultureInfo.InstalledUICulture), "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.AdjustToUniversal, dtNow)
+                        res = DateTime.TryParseExact(dtNow.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.AdjustToUniversal, dtNow)
                         token = GenerateToken(dtNow, hfDoCode.Value, hfSessionCode.Value, hfmhcode.Value)
                     End If
 
@@ -366,7 +366,7 @@ Partial Class Registration
                                 Dim dtNow As DateTime
                                 Dim res As Boolean
                                 dtNow = Convert.ToDateTime(hfDocDate.Value)
-                                res = DateTime.TryParseExact(dtNow.ToString("dd/MM/yyyy", CultureInfo.InstalledUICulture), "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.AdjustToUniversal, dtNow)
+                                res = DateTime.TryParseExact(dtNow.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture), "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.AdjustToUniversal, dtNow)
                                 token = GenerateToken(dtNow, hfDoCode.Value, hfSessionCode.Value, hfmhcode.Value)
                             End If
 
@@ -382,7 +382,7 @@ Partial Class Registration
                             dr("SplDisPerc") = CType(rptitem.Items(i).FindControl("hidrptsplfeedisp"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("SplDisAmount") = CType(rptitem.Items(i).FindControl("hidrptsplfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("Amount") = CType(rptitem.Items(i).FindControl("hidAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
-                            Dim temp As Double = CType(rptitem.Items(i).FindControl("hidAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            Dim temp As Double = Val(CType(rptitem.Items(i).FindControl("hidAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
                             dr("DisPerc") = CType(rptitem.Items(i).FindControl("hidDisPerc"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("DisAmount") = CType(rptitem.Items(i).FindControl("hidDisAmt"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("pd_code") = CType(rptitem.Items(i).FindControl("hidpd_code"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
@@ -399,6 +399,15 @@ Partial Class Registration
                             dr("condacode") = CType(rptitem.Items(i).FindControl("hidconsdacode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("condccode") = CType(rptitem.Items(i).FindControl("hidconsdccode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("VstFees") = CType(rptitem.Items(i).FindControl("hidFeesFlag"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("Tax") = CType(rptitem.Items(i).FindControl("lblTax"), System.Web.UI.WebControls.Label).Text
+                            dr("TaxCode") = CType(rptitem.Items(i).FindControl("hidTaxCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("TaxSalePer") = CType(rptitem.Items(i).FindControl("hidSalesperc"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("Sgstper") = CType(rptitem.Items(i).FindControl("hidSgstper"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("TaxAmt") = CType(rptitem.Items(i).FindControl("lblTaxAmt"), System.Web.UI.HtmlControls.HtmlInputText).Value
+                            dr("ChTax") = CType(rptitem.Items(i).FindControl("hidChTax"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("CrTax") = CType(rptitem.Items(i).FindControl("hidCrTax"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("AdvTaxAmt") = CType(rptitem.Items(i).FindControl("hidAdvTaxAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("SplTaxAmt") = CType(rptitem.Items(i).FindControl("hidSplTaxAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("VSC_CONFEE_RENEWED") = CType(rptitem.Items(i).FindControl("hidFirstConFeeType"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             'Previous Itemslno
                             Itemslno = dr("ItemSlno")
@@ -483,7 +492,7 @@ Partial Class Registration
                             CType(cntEdit.FindControl("hidFootSplTaxAmt"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = CType(RptRegistration.Items(i).FindControl("hidSplTaxAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             CType(RptRegistration.Items(i).FindControl("hidEditd"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "1"
 
-                            Dim rwSelRow As System.Web.UI.HtmlControls.HtmlTableRow = e.Item.FindControl("rwSeleceted")
+                            Dim rwSelRow As System.Web.UI.HtmlControls.HtmlTableRow = RptRegistration.Items(i).FindControl("rwSeleceted")
                             If CType(RptRegistration.Items(i).FindControl("hidDoCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value <> "" Then
                                 rwSelRow.Style(HtmlTextWriterStyle.BackgroundColor) = "#FFCBA4"
                             End If
@@ -527,12 +536,41 @@ Partial Class Registration
                             dr("pd_code") = CType(rptitemdel.Items(i).FindControl("hidpd_code"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("Saved") = CType(rptitemdel.Items(i).FindControl("hidSavd"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             dr("Edited") = CType(rptitemdel.Items(i).FindControl("hidEditd"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("Token") = CType(rptitemdel.Items(i).FindControl("hidToken"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("ConDisPerc") = CType(rptitemdel.Items(i).FindControl("hidDisPerc"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("ConDisAmount") = CType(rptitemdel.Items(i).FindControl("hidDisAmt"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("AdvDisPerc") = CType(rptitemdel.Items(i).FindControl("hidrptadvfeedisp"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("AdvDisAmount") = CType(rptitemdel.Items(i).FindControl("hidrptadvfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("SplDisPerc") = CType(rptitemdel.Items(i).FindControl("hidrptsplfeedisp"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("SplDisAmount") = CType(rptitemdel.Items(i).FindControl("hidrptsplfeedis"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("DisPerc") = CType(rptitemdel.Items(i).FindControl("hidDisPerc"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("DisAmount") = CType(rptitemdel.Items(i).FindControl("hidDisAmt"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("rgdacode") = CType(rptitemdel.Items(i).FindControl("hiddacode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("rgdccode") = CType(rptitemdel.Items(i).FindControl("hiddccode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("advdacode") = CType(rptitemdel.Items(i).FindControl("hidadvdacode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("advdccode") = CType(rptitemdel.Items(i).FindControl("hidadvdccode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("spldacode") = CType(rptitemdel.Items(i).FindControl("hidspldacode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("spldccode") = CType(rptitemdel.Items(i).FindControl("hidspldccode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("condacode") = CType(rptitemdel.Items(i).FindControl("hidconsdacode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("condccode") = CType(rptitemdel.Items(i).FindControl("hidconsdccode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("VstFees") = CType(rptitemdel.Items(i).FindControl("hidFeesFlag"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("Tax") = CType(rptitemdel.Items(i).FindControl("lblTax"), System.Web.UI.WebControls.Label).Text
+                            dr("TaxCode") = CType(rptitemdel.Items(i).FindControl("hidTaxCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("TaxSalePer") = CType(rptitemdel.Items(i).FindControl("hidSalesperc"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("Sgstper") = CType(rptitemdel.Items(i).FindControl("hidSgstper"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("TaxAmt") = CType(rptitemdel.Items(i).FindControl("lblTaxAmt"), System.Web.UI.HtmlControls.HtmlInputText).Value
+                            dr("ChTax") = CType(rptitemdel.Items(i).FindControl("hidChTax"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("CrTax") = CType(rptitemdel.Items(i).FindControl("hidCrTax"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("AdvTaxAmt") = CType(rptitemdel.Items(i).FindControl("hidAdvTaxAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("SplTaxAmt") = CType(rptitemdel.Items(i).FindControl("hidSplTaxAmount"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                            dr("VSC_CONFEE_RENEWED") = CType(rptitemdel.Items(i).FindControl("hidFirstConFeeType"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
 
                             Dim itmslno As String = CType(rptitemdel.Items(i).FindControl("hidItemSlno"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             Dim svdhid As String = CType(rptitemdel.Items(i).FindControl("hidSavd"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
 
                             If ((e.CommandArgument = CType(rptitemdel.Items(i).FindControl("hidItemSlno"), System.Web.UI.HtmlControls.HtmlInputHidden).Value) And (CType(rptitemdel.Items(i).FindControl("hidSavd"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = "1")) Then
                                 dr("Removed") = 1
+                                drcode = CType(rptitemdel.Items(i).FindControl("hidDoCode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             Else
                                 dr("Removed") = CType(rptitemdel.Items(i).FindControl("hidRemovd"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             End If
@@ -578,8 +616,10 @@ Partial Class Registration
                     CType(cntClear.FindControl("txtFootTaxAmt"), System.Web.UI.HtmlControls.HtmlInputText).Value = FormatNumber(0, Convert.ToInt32(decimalCount), TriState.UseDefault, TriState.UseDefault, TriState.False)
                     cntClear = Nothing
                     If RptRegistration.Items.Count > 0 Then
-                        Dim rwSelRow As System.Web.UI.HtmlControls.HtmlTableRow = RptRegistration.Items(0).FindControl("rwSeleceted")
-                        rwSelRow.Style(HtmlTextWriterStyle.BackgroundColor) = ""
+                        For j As Int32 = 0 To RptRegistration.Items.Count - 1
+                            Dim rwSelRow As System.Web.UI.HtmlControls.HtmlTableRow = RptRegistration.Items(j).FindControl("rwSeleceted")
+                            rwSelRow.Style(HtmlTextWriterStyle.BackgroundColor) = ""
+                        Next
                         CType(RptRegistration.Controls(RptRegistration.Controls.Count - 1).FindControl("trFooter"), System.Web.UI.HtmlControls.HtmlTableRow).Visible = False
                     End If
                     If hdupdfrom.Value = "RU" Or hdupdfrom.Value = "VU" Then

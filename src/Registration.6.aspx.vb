@@ -107,7 +107,7 @@ Partial Public Class Registration
                     ' fee, 1 the discount percent, 2 the value for hidactfeedslno, 4 the
                     ' first-consult fee type, 5 a pd code and 6 a fee flag. Part 3 is not read
                     ' here. A value with fewer than seven parts throws on indexing, and the Catch
-                    ' block below only logs that error.
+                    ' block below logs that error and shows a warning.
                     FeeStr = dt.Rows(0).Item("ConsultFee").Split(",")
                     If FeeStr(0) = "" Then
                     Else
@@ -262,11 +262,9 @@ Partial Public Class Registration
                             If (chk = True) Then
                                 chkselect = True
                                 Dim coper As Decimal = GetCoperBasedOnCategory(CType(.FindControl("hidfootpd_code"), HtmlInputHidden).Value)
-                                ' Assigning the hidden field text to Decimal throws on an empty or
-                                ' non-numeric value, which ends the method through the Catch
-                                ' block.
-                                Dim deductper As Decimal = CType(grdInsurance.Rows(i).FindControl("hidDeductper"), HtmlInputHidden).Value
-                                Dim deductamt As Decimal = CType(grdInsurance.Rows(i).FindControl("hidDeductAmt"), HtmlInputHidden).Value
+                                ' Val reads an empty or non-numeric deduct as 0.
+                                Dim deductper As Decimal = Val(CType(grdInsurance.Rows(i).FindControl("hidDeductper"), HtmlInputHidden).Value)
+                                Dim deductamt As Decimal = Val(CType(grdInsurance.Rows(i).FindControl("hidDeductAmt"), HtmlInputHidden).Value)
                                 If coper = 0 Then
                                     coper = CType(grdInsurance.Rows(i).FindControl("hidCopayper"), HtmlInputHidden).Value
                                 End If
@@ -322,9 +320,9 @@ Partial Public Class Registration
                     TaxAmountCalculation(DoCode, DisAmt, "", 0, dtFinalDrt, dtCompHead)
 
 
-                    ' Amt starts from FeeStr(0), not from the consult fee box. Zeroing the box for
-                    ' an online booking does not reduce this total.
-                    Dim Amt As Double = Convert.ToDouble(IIf(FeeStr(0) = "", "0", FeeStr(0))) - Convert.ToDouble(DisAmt)
+                    ' Amt starts from hfConsultFee, so a consult fee zeroed for an online booking
+                    ' is not charged again.
+                    Dim Amt As Double = Convert.ToDouble(IIf(FeeStr(0) = "", "0", hfConsultFee.Value)) - Convert.ToDouble(DisAmt)
 
                     ' For a positive discount under a scheme, the scheme's account codes replace
                     ' the category codes set from GetOpDocCategory.
@@ -383,8 +381,9 @@ Partial Public Class Registration
                 _genfun.RunScript(Me, "$('#btnCancel').attr('disabled','disabled');", True)
             End If
         Catch ex As Exception
-            ' Errors hide the loading overlay and are logged. The user sees no message.
+            ' Errors hide the loading overlay, are logged and shown to the user.
             _genfun.RunScript(Me, "$('#Loading').css('display','none');", True)
+            _genfun.RunScript(Me, "ShowError('Warning','Doctor fee details could not be loaded');", False)
             _genfun.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod.Name & " , " & "Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub

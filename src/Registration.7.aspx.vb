@@ -128,6 +128,7 @@ Partial Public Class Registration
                             Return
                         End If
                     End If
+                    Dim doCodes As New List(Of String)
                     rpcDto.Clear()
                     If (RptRegistration.Items.Count > 0) Then
 
@@ -161,6 +162,7 @@ Partial Public Class Registration
                                 cConsult.Rpc_Code = "CN"
                                 cConsult.Do_Code = CType(.Items(i).FindControl("hidDoCode"), HtmlInputHidden).Value
                                 cReceipt.Do_Code = CType(.Items(i).FindControl("hidDoCode"), HtmlInputHidden).Value   '-------------------added
+                                doCodes.Add(cReceipt.Do_Code)
 
                                 rpcDto.Add(cConsult)
                                 If (Convert.ToDecimal(CType(.Items(i).FindControl("hidAdvFee"), HtmlInputHidden).Value) > 0) Then
@@ -179,9 +181,11 @@ Partial Public Class Registration
                             Next
                         End With
                     End If
+                    If doCodes.Count = 0 Then doCodes.Add(cReceipt.Do_Code)
+                    For Each doCode As String In doCodes
                     Dim dtbills As New DataTable
                     Dim BillsBll As New OPVisitCloseBLL
-                    dtbills = BillsBll.GetOPBills(cReceipt.Vsc_SlNo, cReceipt.Do_Code, "Reg")
+                    dtbills = BillsBll.GetOPBills(cReceipt.Vsc_SlNo, doCode, "Reg")
                     If dtbills.Rows.Count > 0 Then
                         If hfmenu.Value = "V" Then
                             RunScript("ShowError('Warning','Cannot cancel the visit," & dtbills.Rows(0)("'OPBILLS'").ToString & " not yet collected');", False)
@@ -193,7 +197,7 @@ Partial Public Class Registration
                     End If
                     Dim bbllcare As New CareDeskBLL
                     Dim dtstatus As New DataTable
-                    dtstatus = bbllcare.GetVisitStatus(cReceipt.Vsc_SlNo, cReceipt.Do_Code)
+                    dtstatus = bbllcare.GetVisitStatus(cReceipt.Vsc_SlNo, doCode)
                     If dtstatus.Rows.Count > 0 Then
                         If dtstatus.Rows(0)("vsc_status") <> "P" Then
                             Select Case dtstatus.Rows(0)("vsc_status")
@@ -213,6 +217,7 @@ Partial Public Class Registration
 
                         End If
                     End If
+                    Next
 
                     logDto.APC_DOCNO = txtPatientID.Value
                     logDto.APD_DOCDATE = billDate & " " & TimeOfDay.ToString("hh:mm:ss tt")

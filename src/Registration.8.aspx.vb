@@ -411,6 +411,7 @@ Partial Public Class Registration
         Catch ex As Exception
             Dim _genfun As GenFunction = New GenFunction
             _genfun.AddToLogFile("Method : " + System.Reflection.MethodInfo.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genfun.RunScript(Me, "ShowError('Error','Unable to load patient details');", True)
         End Try
 
     End Sub

@@ -261,9 +261,9 @@ Partial Class Registration
                     If ldtcredit.Rows(0).Item("cuc_blacklisted").ToString() = "Y" Then
                         lblcreditlimit.InnerHtml = "Customer Blacklisted"
                     Else
-                        ' Convert.ToInt32 throws on an empty or fractional limit, which ends the
+                        ' Convert.ToDecimal throws on an empty limit, which ends the
                         ' handler in the catch. A zero limit shows no organisation line.
-                        If Convert.ToInt32(ldtcredit.Rows(0).Item("cun_limit").ToString()) <> 0 Then
+                        If Convert.ToDecimal(ldtcredit.Rows(0).Item("cun_limit").ToString()) <> 0 Then
                             ' Remaining equals limit minus amount given. For example, 5000 - 1200
                             ' = 3800. With 5000 and 6000, hdncreditlimit holds -1000 while the
                             ' label shows Remaining 0.
@@ -285,7 +285,7 @@ Partial Class Registration
                 If ldtcredit.Rows.Count > 0 Then
                     lblcreditlimit.Visible = True
                     ' A zero patient limit adds nothing and leaves hidCrLimit unchanged.
-                    If Convert.ToInt32(ldtcredit.Rows(0).Item("CREDIT_LIMIT").ToString()) <> 0 Then
+                    If Convert.ToDecimal(ldtcredit.Rows(0).Item("CREDIT_LIMIT").ToString()) <> 0 Then
                         lnclimit = Convert.ToDecimal(IIf(ldtcredit.Rows(0).Item("CREDIT_LIMIT").ToString() <> "", ldtcredit.Rows(0).Item("CREDIT_LIMIT").ToString(), 0)) - (IIf(ldtcredit.Rows(0).Item("CREDIT_GIVEN").ToString() <> "", ldtcredit.Rows(0).Item("CREDIT_GIVEN").ToString(), 0))
                         hidCrLimit.Value = lnclimit
                         ' The patient line is appended under the organisation line with a line

@@ -86,6 +86,7 @@ Partial Class Registration
         Dim taxAmount As Decimal
         Dim patTax As Decimal
         Dim coTax As Decimal
+        Dim totalCoTax As Decimal = 0
         Dim salePerc As Decimal
         Dim totalprice As Decimal
         Dim copaybasedon As String = ""
@@ -106,7 +107,7 @@ Partial Class Registration
         If RptRegistration.Items.Count > 0 Then
 
             For i As Integer = 0 To RptRegistration.Items.Count - 1
-                If Convert.ToDecimal(CType(RptRegistration.Items(i).FindControl("hidConsultFee"), HtmlControls.HtmlInputHidden).Value) > 0 Then
+                If Convert.ToDecimal(IIf(CType(RptRegistration.Items(i).FindControl("hidConsultFee"), HtmlControls.HtmlInputHidden).Value = "", "0", CType(RptRegistration.Items(i).FindControl("hidConsultFee"), HtmlControls.HtmlInputHidden).Value)) > 0 Then
 
                     originalPrice = Convert.ToDecimal(IIf(CType(RptRegistration.Items(i).FindControl("hidConsultFee"), HtmlControls.HtmlInputHidden).Value = "", "0", CType(RptRegistration.Items(i).FindControl("hidConsultFee"), HtmlControls.HtmlInputHidden).Value))
 
@@ -171,6 +172,7 @@ Partial Class Registration
                                 copayPatient = copayPatient + rowCopay
 
                                 taxOriginalAmount = originalPrice - (rowCopay + deductAmount)
+                                consultDiscount = Convert.ToDecimal(IIf(CType(RptRegistration.Items(i).FindControl("hidconsultfeedisp"), HtmlControls.HtmlInputHidden).Value = "", "0", CType(RptRegistration.Items(i).FindControl("hidconsultfeedisp"), HtmlControls.HtmlInputHidden).Value))
                                 totalprice = Convert.ToDecimal(IIf(CType(RptRegistration.Items(i).FindControl("hidconsultfeedis"), HtmlControls.HtmlInputHidden).Value = "", "0", CType(RptRegistration.Items(i).FindControl("hidconsultfeedis"), HtmlControls.HtmlInputHidden).Value))
 
                                 If consultDiscount = 0 And totalprice > 0 Then
@@ -221,6 +223,7 @@ Partial Class Registration
                                 patTax = CDec(FormatNumber(taxAmount, decimalCount, , , TriState.False).ToString)
                                 coTax = 0
                             End If
+                            totalCoTax = totalCoTax + coTax
                         End If
 
 
@@ -327,6 +330,7 @@ Partial Class Registration
                                     coTax = 0
 
                                 End If
+                                totalCoTax = totalCoTax + coTax
                             End If
 
                         Next
@@ -335,10 +339,10 @@ Partial Class Registration
             Next
         End If
 
-        txtcashPOP.Value = FormatNumber(copayCompany + copayPatient + coTax, decimalCount, , , TriState.False)
-        txtpatpayPOP.Value = FormatNumber(copayCompany + copayPatient + coTax, decimalCount, , , TriState.False)
-        txttotalsettle.Value = FormatNumber(copayCompany + copayPatient + coTax, decimalCount, , , TriState.False)
-        txtcashsettle.Value = FormatNumber(copayCompany + copayPatient + coTax, decimalCount, , , TriState.False)
+        txtcashPOP.Value = FormatNumber(copayCompany + copayPatient + totalCoTax, decimalCount, , , TriState.False)
+        txtpatpayPOP.Value = FormatNumber(copayCompany + copayPatient + totalCoTax, decimalCount, , , TriState.False)
+        txttotalsettle.Value = FormatNumber(copayCompany + copayPatient + totalCoTax, decimalCount, , , TriState.False)
+        txtcashsettle.Value = FormatNumber(copayCompany + copayPatient + totalCoTax, decimalCount, , , TriState.False)
     End Sub
 #End Region
 

@@ -147,6 +147,10 @@ Partial Public Class Registration
 
                 DirectCast(RptRegistration.Controls(RptRegistration.Controls.Count - 1).Controls(0).FindControl("hidFootSplTaxAmt"), HtmlInputHidden).Value = otherfeetax
 
+            Else
+
+                DirectCast(RptRegistration.Controls(RptRegistration.Controls.Count - 1).Controls(0).FindControl("hidFootSplTaxAmt"), HtmlInputHidden).Value = "0"
+
             End If
 
             LoadRights()

@@ -415,7 +415,7 @@ Partial Public Class Registration
 
                                                 dr("TaxSalePer") = IIf(dttax.Rows(0)("TXN_SALPER").ToString <> "", dttax.Rows(0)("TXN_SALPER").ToString, "")
                                                 dr("Sgstper") = IIf(dttax.Rows(0)("DON_TAXSPLITPER").ToString() <> "0", dttax.Rows(0)("DON_TAXSPLITPER").ToString, "")
-                                                taxSalesPer = dttax.Rows(0)("TXN_SALPER").ToString()
+                                                taxSalesPer = Val(dttax.Rows(0)("TXN_SALPER").ToString())
                                             End If
                                         End If
                                     End If
@@ -430,7 +430,7 @@ Partial Public Class Registration
                                     Dim noramt As Decimal
                                     Dim regrnwltax As Decimal
                                     Dim regrnwl, mlc As Decimal
-                                    regamt = hfConsultFee.Value
+                                    regamt = Val(dr("ConsultFee").ToString())
                                     spamt = splFee
                                     advamt = advFee
                                     regrnwl = Val(txtRegRenewalAmt.Value)
@@ -460,9 +460,9 @@ Partial Public Class Registration
                                     Dim mlc_tax As Decimal
 
                                     mlc_tax = mlc * mlctaxper / 100
-                                    regtax = Math.Round(CDbl(regtax), CType(decimalCount, Integer))
-                                    sptax = Math.Round(CDbl(sptax), CType(decimalCount, Integer))
-                                    advTax = Math.Round(CDbl(advTax), CType(decimalCount, Integer))
+                                    regtax = Math.Round(regtax, CType(decimalCount, Integer), MidpointRounding.AwayFromZero)
+                                    sptax = Math.Round(sptax, CType(decimalCount, Integer), MidpointRounding.AwayFromZero)
+                                    advTax = Math.Round(advTax, CType(decimalCount, Integer), MidpointRounding.AwayFromZero)
 
 
                                     dr("TaxAmt") = FormatNumber(regtax, CType(decimalCount, Integer), TriState.UseDefault, TriState.UseDefault, TriState.False)
@@ -476,7 +476,7 @@ Partial Public Class Registration
 
                                     mydt.Rows.Add(dr)
                                     mydt.AcceptChanges()
-                                    disamount = disamount + Convert.ToDecimal(dr("Amount"))
+                                    disamount = disamount + If(IsDBNull(dr("Amount")), 0D, Convert.ToDecimal(dr("Amount")))
                                 End If
                             Next
                         End If

@@ -97,8 +97,8 @@ Partial Public Class Registration
             For rptrow As Integer = 0 To RptRegistration.Items.Count - 1
                 ' userID is a running total of CheckVisit results over all selected doctors. Any
                 ' total above 0 blocks the save below unless hidSearchValues is "update". The
-                ' session code is read from the first row for every doctor.
-                userID = userID + _registrationBLL.CheckVisit(txtPatientID.Value, CType(RptRegistration.Items(rptrow).FindControl("hidDoCode"), HtmlInputHidden).Value, CType(RptRegistration.Items(0).FindControl("hidSessionCode"), HtmlInputHidden).Value, billDate, CStr(Session("HoCode")))
+                ' session code is read from each doctor's own row.
+                userID = userID + _registrationBLL.CheckVisit(txtPatientID.Value, CType(RptRegistration.Items(rptrow).FindControl("hidDoCode"), HtmlInputHidden).Value, CType(RptRegistration.Items(rptrow).FindControl("hidSessionCode"), HtmlInputHidden).Value, billDate, CStr(Session("HoCode")))
                 Dim strCheck As String = ""
                 strCheck = New Cylaza.Mediware.CAS.Domain.RegistrationBLL().Checkvisitstatus(CType(RptRegistration.Items(rptrow).FindControl("hidDoCode"), HtmlInputHidden).Value, txtPatientID.Value, CStr(Session("HoCode")))
                 ' hdnvisitcount is only ever set to "1" here and never cleared. One doctor with
@@ -501,10 +501,9 @@ Partial Public Class Registration
                     _genfun.RunScript(Me, "$('#btnadvsav').click();", True)
                 End If
 
-            ElseIf hdupdfrom.Value = "RU" Or hdupdfrom.Value = "VU" And hdnopccashcollect.Value <> "Y" Then
-                ' And binds tighter than Or in the ElseIf above. So this branch is reached for
-                ' every "RU" update, but for "VU" only when hdnopccashcollect is not "Y". When
-                ' hdnedit is "S" nothing is triggered here.
+            ElseIf (hdupdfrom.Value = "RU" Or hdupdfrom.Value = "VU") And hdnopccashcollect.Value <> "Y" Then
+                ' This branch is reached for "RU" and "VU" updates only when hdnopccashcollect
+                ' is not "Y". When hdnedit is "S" nothing is triggered here.
                 If hdnedit.Value = "S" Then
 
                 ElseIf cmbPaymentType.SelectedValue = "C" And Convert.ToDecimal(IIf(hidTotPayable.Value = "", "0", hidTotPayable.Value)) - Convert.ToDecimal(IIf(hidadvance.Value = "", "0", hidadvance.Value)) > 0 Then
@@ -582,8 +581,10 @@ Partial Public Class Registration
             End If
 
         Catch ex As Exception
-            ' Errors are only logged and the button re-enabled; no message reaches the user.
+            ' Errors are logged, the user is asked to check whether the registration was saved, and the button is
+            ' re-enabled.
             _genfun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            RunScript("ShowError('Warning','An error occurred while saving. Please check whether the registration was saved before trying again.');", False)
             _genfun.RunScript(Me, "$(document).ready(function() { $('#btnRegistration').removeAttr('disabled');});", False)
         End Try
 

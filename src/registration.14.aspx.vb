@@ -28,7 +28,7 @@ Partial Public Class Registration
                     ' balance is worked out.
                     If dtCust.Rows(0).Item("cuc_blacklisted").ToString() = "Y" Then
                         lblcreditlimit.InnerHtml = "Customer Blacklisted"
-                    ElseIf (Convert.ToInt32(dtCust.Rows(0).Item("cun_limit").ToString()) <> 0) Then
+                    ElseIf (dtCust.Rows(0).Item("cun_limit").ToString() <> "" AndAlso Convert.ToDecimal(dtCust.Rows(0).Item("cun_limit").ToString()) <> 0) Then
                         ' Remaining balance is limit minus amount given, with an empty amount
                         ' given counted as 0, e.g. 5000 - 1200 = 3800.
                         balance = Convert.ToDecimal(IIf(dtCust.Rows(0).Item("cun_limit").ToString() <> "", dtCust.Rows(0).Item("cun_limit").ToString(), 0)) - IIf(dtCust.Rows(0).Item("cun_amtgiven").ToString() <> "", dtCust.Rows(0).Item("cun_amtgiven").ToString(), 0)
@@ -47,7 +47,7 @@ Partial Public Class Registration
 
                 If dtCust.Rows.Count > 0 Then
                     lblcreditlimit.Visible = True
-                    If (Convert.ToInt32(dtCust.Rows(0).Item("CREDIT_LIMIT").ToString()) <> 0) Then
+                    If (dtCust.Rows(0).Item("CREDIT_LIMIT").ToString() <> "" AndAlso Convert.ToDecimal(dtCust.Rows(0).Item("CREDIT_LIMIT").ToString()) <> 0) Then
                         balance = Convert.ToDecimal(IIf(dtCust.Rows(0).Item("CREDIT_LIMIT").ToString() <> "", dtCust.Rows(0).Item("CREDIT_LIMIT").ToString(), 0)) - IIf(dtCust.Rows(0).Item("CREDIT_GIVEN").ToString() <> "", dtCust.Rows(0).Item("CREDIT_GIVEN").ToString(), 0)
                         ' The patient balance goes to hidCrLimit, separate from the customer
                         ' balance in hdncreditlimit.

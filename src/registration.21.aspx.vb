@@ -42,7 +42,7 @@ Partial Public Class Registration
                 End If
                 txtTPAID.Value = IIf(IsDBNull(insdr(0)("TPA_ID")), "", insdr(0)("TPA_ID"))
                 txtInsurance.Value = IIf(IsDBNull(insdr(0)("POLICYNAME")), "", insdr(0)("POLICYNAME"))
-                txtPolicy.Value = IIf(IsDBNull(insdt.Rows(0)("POLICYNAME")), "", insdt.Rows(0)("POLICYNAME"))
+                txtPolicy.Value = IIf(IsDBNull(insdr(0)("POLICYNAME")), "", insdr(0)("POLICYNAME"))
                 txtPolicyNo.Value = IIf(IsDBNull(insdr(0)("INS_POLICYNO")), "", insdr(0)("INS_POLICYNO"))
                 txtInsOrganisation.Value = IIf(IsDBNull(insdr(0)("INSCOMPANY")), "", insdr(0)("INSCOMPANY"))
                 txtMemberID.Value = IIf(IsDBNull(insdr(0)("INC_MEMBERID")), "", insdr(0)("INC_MEMBERID"))
@@ -133,7 +133,7 @@ Partial Public Class Registration
                 hidInsurance.Value = IIf(IsDBNull(insdr(0)("IN_CODE")), "", insdr(0)("IN_CODE"))
                 hidPolicy.Value = IIf(IsDBNull(insdr(0)("PO_CODE")), "", insdr(0)("PO_CODE"))
 
-                txtPolicy.Value = IIf(IsDBNull(insdt.Rows(0)("POLICYNAME")), "", insdt.Rows(0)("POLICYNAME"))
+                txtPolicy.Value = IIf(IsDBNull(insdr(0)("POLICYNAME")), "", insdr(0)("POLICYNAME"))
 
                 txtPolicyNo.Value = IIf(IsDBNull(insdr(0)("INS_POLICYNO")), "", insdr(0)("INS_POLICYNO"))
                 txtInsOrganisation.Value = IIf(IsDBNull(insdr(0)("INSCOMPANY")), "", insdr(0)("INSCOMPANY"))

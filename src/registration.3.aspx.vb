@@ -121,7 +121,7 @@ Partial Public Class Registration
                         lblPrState.InnerHtml = "State"
                         txtPrState.Visible = True
                         lblPrPhone.Visible = True
-                        txtPrPhone.Attributes.Add("width", "39%")
+                        txtPrPhone.Style.Add("width", "39%")
                         txtPrPhone.Style.Add("float", "right")
                         _genfun.RunScript(Me, "$('.Common').show();", True) 'ShowCommon
                         lblEmirates.InnerHtml = "National ID"
@@ -243,7 +243,7 @@ Partial Public Class Registration
                     IPouCode = hdnoucode.Value
                     IpPtNo = Request("Patno")
                     Session("OpCounter") = Request("oucode")
-                    IpNo = Request("IpNo")
+                    IpNo = If(Request("IpNo"), "")
                     cmbPaymentType.Enabled = False
                     btnadvncbook.Visible = False
                     btnservicewise.Visible = False
@@ -685,7 +685,7 @@ Partial Public Class Registration
                             hdntoken.Value = ""
                         End If
                     End If
-                    hdntoken.Value = Request("Token")
+                    If Request("Token") <> "undefined" And Request("Token") <> "" Then hdntoken.Value = Request("Token")
                     _genfun.RunScript(Me, "Tabsetting();SetToken();SetDateFormat();", False)
                     FillRepeater("")
                     LoadAppointment(Request("Bkslno"))

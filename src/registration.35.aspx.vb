@@ -230,6 +230,7 @@ Partial Public Class Registration
                 Dim f As Control = RptRegistration.Controls(RptRegistration.Controls.Count - 1).Controls(0)
 
                 dt_DoctorFeeForRenewal = New RegistrationBLL().GetDoctorFeeForRenewal(CType(f.FindControl("hidFootDoCode"), HtmlInputHidden).Value, Session("HoCode"))
+                doCode = CType(f.FindControl("hidFootDoCode"), HtmlInputHidden).Value
                 dt_OpFeeNew = New RegistrationBLL().GetOPFeeDetails(Session("HoCode"))
                 dtpatreg = New RegistrationBLL().GetPatientRegistrationDetails()
 

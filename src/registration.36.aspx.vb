@@ -107,7 +107,7 @@ Partial Public Class Registration
         Dim msg As String = ""
         Try
             msg = _registrationBLL.CheckDeathOfPatient(txtPatientID.Value, 0)
-            If (msg <> "") Or (msg <> "Nothing") Then
+            If (msg <> "") And (msg <> "Nothing") And (msg <> "0") Then
                 RunScript("ShowError('Warning','The patient is died.');", False)
                 Return False
             Else
@@ -157,7 +157,7 @@ Partial Public Class Registration
         Dim validOp As String = ""
         Try
             validOp = _registrationBLL.CheckValidOpNumber(txtPatientID.Value)
-            If (validOp <> "") Or (validOp <> "Nothing") Then
+            If (validOp = "") Or (validOp = "Nothing") Or (validOp = "False") Or (validOp = "0") Then
                 RunScript("ShowError('Warning','The op number is not valid.');", False)
                 chkInsurance.Focus()
                 Return False

@@ -59,11 +59,11 @@ Partial Class Registration
                     Advtaxamt = (Advamt * Advtaxper) / 100
                     MlcTaxAmt = (MlcFee * MlcTaxAmt) / 100
 
-                    Taxamt = Math.Round(Convert.ToDouble(Taxamt), Convert.ToInt32(decimalCount))
-                    SplTaxAmt = Math.Round(Convert.ToDouble(SplTaxAmt), Convert.ToInt32(decimalCount))
-                    Advtaxamt = Math.Round(Convert.ToDouble(Advtaxamt), Convert.ToInt32(decimalCount))
-                    RegTaxAmt = Math.Round(Convert.ToDouble(RegTaxAmt), Convert.ToInt32(decimalCount))
-                    MlcTaxAmt = Math.Round(Convert.ToDouble(MlcTaxAmt), Convert.ToInt32(decimalCount))
+                    Taxamt = Math.Round(Taxamt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    SplTaxAmt = Math.Round(SplTaxAmt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    Advtaxamt = Math.Round(Advtaxamt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    RegTaxAmt = Math.Round(RegTaxAmt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    MlcTaxAmt = Math.Round(MlcTaxAmt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
 
                     lbltotaltax.Value = FormatNumber(Taxamt + SplTaxAmt + Advtaxamt + RegTaxAmt + MlcTaxAmt, Convert.ToInt32(decimalCount), , , TriState.False)
 
@@ -111,11 +111,11 @@ Partial Class Registration
                     Advtaxamt = (Advamt * Advtaxper) / 100
                     MlcTaxAmt = (MlcFee * MlcTaxAmt) / 100
 
-                    Taxamt = Math.Round(Convert.ToDouble(Taxamt), Convert.ToInt32(decimalCount))
-                    SplTaxAmt = Math.Round(Convert.ToDouble(SplTaxAmt), Convert.ToInt32(decimalCount))
-                    Advtaxamt = Math.Round(Convert.ToDouble(Advtaxamt), Convert.ToInt32(decimalCount))
-                    RegTaxAmt = Math.Round(Convert.ToDouble(RegTaxAmt), Convert.ToInt32(decimalCount))
-                    MlcTaxAmt = Math.Round(Convert.ToDouble(MlcTaxAmt), Convert.ToInt32(decimalCount))
+                    Taxamt = Math.Round(Taxamt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    SplTaxAmt = Math.Round(SplTaxAmt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    Advtaxamt = Math.Round(Advtaxamt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    RegTaxAmt = Math.Round(RegTaxAmt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    MlcTaxAmt = Math.Round(MlcTaxAmt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
 
                     _DtRow("TaxAmt") = FormatNumber(Taxamt, Convert.ToInt32(decimalCount), , , TriState.False)
                     _DtRow("AdvTaxAmt") = FormatNumber(Advtaxamt, Convert.ToInt32(decimalCount), , , TriState.False)
@@ -165,11 +165,11 @@ Partial Class Registration
                     Advtaxamt = (Advamt * Advtaxper) / 100
                     MlcTaxAmt = (MlcFee * MlcTaxAmt) / 100
 
-                    Taxamt = Math.Round(Convert.ToDouble(Taxamt), Convert.ToInt32(decimalCount))
-                    SplTaxAmt = Math.Round(Convert.ToDouble(SplTaxAmt), Convert.ToInt32(decimalCount))
-                    Advtaxamt = Math.Round(Convert.ToDouble(Advtaxamt), Convert.ToInt32(decimalCount))
-                    RegTaxAmt = Math.Round(Convert.ToDouble(RegTaxAmt), Convert.ToInt32(decimalCount))
-                    MlcTaxAmt = Math.Round(Convert.ToDouble(MlcTaxAmt), Convert.ToInt32(decimalCount))
+                    Taxamt = Math.Round(Taxamt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    SplTaxAmt = Math.Round(SplTaxAmt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    Advtaxamt = Math.Round(Advtaxamt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    RegTaxAmt = Math.Round(RegTaxAmt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
+                    MlcTaxAmt = Math.Round(MlcTaxAmt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
 
                     CType(item.FindControl("txtFootTaxAmt"), HtmlControls.HtmlInputText).Value = FormatNumber(Taxamt, Convert.ToInt32(decimalCount), , , TriState.False)
                     CType(item.FindControl("hidFootAdvTaxAmt"), HtmlControls.HtmlInputHidden).Value = FormatNumber(Advtaxamt, Convert.ToInt32(decimalCount), , , TriState.False)
@@ -203,7 +203,7 @@ Partial Class Registration
             Else
                 RegTaxAmt = (Regfee * RegTaxPer) / 100
             End If
-            RegTaxAmt = Math.Round(Convert.ToDouble(RegTaxAmt), Convert.ToInt32(decimalCount))
+            RegTaxAmt = Math.Round(RegTaxAmt, Convert.ToInt32(decimalCount), MidpointRounding.AwayFromZero)
             hidRegTaxAmount.Value = FormatNumber(RegTaxAmt, Convert.ToInt32(decimalCount), , , TriState.False)
         End If
     End Sub
@@ -271,6 +271,12 @@ Partial Class Registration
                 Result.Add("FileName", "")
                 Return Result
             End If
+            Dim appRoot As String = HttpRuntime.AppDomainAppPath.TrimEnd("\"c, "/"c) & Path.DirectorySeparatorChar
+            If Not (Path.GetFullPath(paramData("mappath")).TrimEnd("\"c, "/"c) & Path.DirectorySeparatorChar).StartsWith(appRoot, StringComparison.OrdinalIgnoreCase) Then
+                Result.Add("Flag", "Failure")
+                Result.Add("FileName", "")
+                Return Result
+            End If
             If Not System.IO.Directory.Exists(paramData("mappath") & "\..\Documents\Temp\") Then
                 System.IO.Directory.CreateDirectory(paramData("mappath") & "\..\Documents\Temp\")
             End If
@@ -315,6 +321,10 @@ Partial Class Registration
                     _GenFun.FtpUploadFile(bytes, _HospitalSettingsDto.FtpImagePath & "/" & AttFileName & paramData("ptno") & "/IDCards/" & filename_NoExt, _HospitalSettingsDto.FtpUserName, _HospitalSettingsDto.FtpPassword)
                     Result.Add("Flag", "Success")
                     Result.Add("FileName", filename_NoExt)
+                    Return Result
+                Else
+                    Result.Add("Flag", "Failure")
+                    Result.Add("FileName", "")
                     Return Result
                 End If
             Else

@@ -127,7 +127,7 @@ Partial Class Registration
         Catch ex As Exception
             _return.Add("success", "No Token details found..")
             genfun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
-            Return Nothing
+            Return _return
         End Try
     End Function
 
@@ -156,7 +156,7 @@ Partial Class Registration
         Catch ex As Exception
             _return.Add("App", "N")
             genfun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
-            Return Nothing
+            Return _return
         End Try
     End Function
     <System.Web.Services.WebMethod()> _
@@ -179,7 +179,7 @@ Partial Class Registration
         Catch ex As Exception
             _return.Add("Scheme", "N")
             genfun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
-            Return Nothing
+            Return _return
         End Try
     End Function
 

@@ -348,7 +348,7 @@ Partial Class Registration
                     ' The receipt's patient number replaces the text-box value set above for
                     ' PatientNo.
                     _visitDto.PatientNo = _receiptDTO.Pt_No
-                    _patientDto.ptnRegFee = txtRegRenewalAmt.Value
+                    _patientDto.ptnRegFee = FormatNumber(IIf(txtRegRenewalAmt.Value = "", "0", txtRegRenewalAmt.Value), 2)
                     ' Rpn_Collected is never loaded from the row in this branch, so this takes
                     ' whatever value the caller's receipt object already held.
                     _patientDto.ptnTotal = _receiptDTO.Rpn_Collected

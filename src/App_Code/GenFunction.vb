@@ -64,6 +64,7 @@ Public Class GenFunction
                 request.GetResponse().Close()
             Catch ex As WebException
                 Dim response As FtpWebResponse = TryCast(ex.Response, FtpWebResponse)
+                If response IsNot Nothing Then response.Close()
                 If response Is Nothing OrElse response.StatusCode <> FtpStatusCode.ActionNotTakenFileUnavailable Then
                     AddToLogFile("Method : FtpCreateFolder , Exception: " & ex.Message, ex, "", "")
                     Return False

@@ -299,8 +299,8 @@ Partial Class Registration
                             If Chk = True Then
                                 GridCheck = True
                                 NewcopayPer = GetCoperBasedOnCategory(odr.Item("pd_code"))
-                                DedConsFeePer1 = CType(grdInsurance.Rows(i).FindControl("hidDeductper"), HtmlInputHidden).Value
-                                DedAmt1 = CType(grdInsurance.Rows(i).FindControl("hidDeductAmt"), HtmlInputHidden).Value
+                                DedConsFeePer1 = Val(CType(grdInsurance.Rows(i).FindControl("hidDeductper"), HtmlInputHidden).Value)
+                                DedAmt1 = Val(CType(grdInsurance.Rows(i).FindControl("hidDeductAmt"), HtmlInputHidden).Value)
                                 If NewcopayPer = 0 Then
                                     NewcopayPer = CType(grdInsurance.Rows(i).FindControl("hidCopayper"), HtmlInputHidden).Value
                                 End If
@@ -489,8 +489,8 @@ Partial Class Registration
                                         Dim CopayAftDedu As Decimal
                                         Dim DiscountAmt As Decimal
                                         copay = GetCoperBasedOnCategory(fees(5))
-                                        DedConsFeePer = CType(grdInsurance.Rows(i).FindControl("hidDeductper"), HtmlInputHidden).Value
-                                        DedAmt = CType(grdInsurance.Rows(i).FindControl("hidDeductAmt"), HtmlInputHidden).Value
+                                        DedConsFeePer = Val(CType(grdInsurance.Rows(i).FindControl("hidDeductper"), HtmlInputHidden).Value)
+                                        DedAmt = Val(CType(grdInsurance.Rows(i).FindControl("hidDeductAmt"), HtmlInputHidden).Value)
                                         If copay = 0 Then
                                             copay = CType(grdInsurance.Rows(i).FindControl("hidCopayper"), HtmlInputHidden).Value
                                         End If

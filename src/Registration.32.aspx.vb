@@ -306,8 +306,8 @@ Partial Public Class Registration
                                         chkexlu = True
                                         CoPerPer = GetCoperBasedOnCategory(PdCode)
 
-                                        DedPer = CType(grdInsurance.Rows(grdRow).FindControl("hidDeductper"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
-                                        DedAmt = CType(grdInsurance.Rows(grdRow).FindControl("hidDeductAmt"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
+                                        DedPer = Val(CType(grdInsurance.Rows(grdRow).FindControl("hidDeductper"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
+                                        DedAmt = Val(CType(grdInsurance.Rows(grdRow).FindControl("hidDeductAmt"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
 
 
                                         If CoPerPer = 0 Then

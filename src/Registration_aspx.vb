@@ -234,8 +234,8 @@ Partial Class Registration
 
 
                                 preCoPay = GetCoperBasedOnCategory(copaybasedon)
-                                postCoPay = CType(grdInsurance.Rows(grdRow).FindControl("hidDeductper"), HtmlControls.HtmlInputHidden).Value
-                                deductAmount = CType(grdInsurance.Rows(grdRow).FindControl("hidDeductAmt"), HtmlControls.HtmlInputHidden).Value
+                                postCoPay = Val(CType(grdInsurance.Rows(grdRow).FindControl("hidDeductper"), HtmlControls.HtmlInputHidden).Value)
+                                deductAmount = Val(CType(grdInsurance.Rows(grdRow).FindControl("hidDeductAmt"), HtmlControls.HtmlInputHidden).Value)
                                 If preCoPay = 0 Then
                                     preCoPay = CType(grdInsurance.Rows(grdRow).FindControl("hidCopayper"), HtmlControls.HtmlInputHidden).Value
                                 End If

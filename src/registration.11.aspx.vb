@@ -343,8 +343,8 @@ Partial Public Class Registration
                                                 If ichk = True Then
                                                     IsInsSelected = True
                                                     copayper = GetCoperBasedOnCategory(dr("Pd_Code"))
-                                                    deductper = CType(grdInsurance.Rows(ins).FindControl("hidDeductper"), HtmlControls.HtmlInputHidden).Value
-                                                    deductAmt = CType(grdInsurance.Rows(ins).FindControl("hidDeductAmt"), HtmlControls.HtmlInputHidden).Value
+                                                    deductper = Val(CType(grdInsurance.Rows(ins).FindControl("hidDeductper"), HtmlControls.HtmlInputHidden).Value)
+                                                    deductAmt = Val(CType(grdInsurance.Rows(ins).FindControl("hidDeductAmt"), HtmlControls.HtmlInputHidden).Value)
 
                                                     If copayper = 0 Then
                                                         copayper = CType(grdInsurance.Rows(ins).FindControl("hidCopayper"), HtmlControls.HtmlInputHidden).Value

@@ -53,6 +53,8 @@ Public Class DocumentJobsTests
         browser.PostBack("", New Dictionary(Of String, String) From {{Footer & "ImageButton1.x", "1"}, {Footer & "ImageButton1.y", "1"}})
         Assert.Equal("P1234567", browser.Fields()("rptdocuments$ctl02$txtCardID"))
         Assert.Equal(stored, browser.Fields()("rptdocuments$ctl02$hidfootfilename"))
+        browser.PostBack("", New Dictionary(Of String, String) From {{"rptdocuments$ctl02$txtCardID", "P7654321"}, {"rptdocuments$ctl02$imgAdd.x", "1"}, {"rptdocuments$ctl02$imgAdd.y", "1"}})
+        Assert.Equal({"P7654321", stored}, {browser.Fields()(Footer & "txtCardIdItem"), browser.Fields()(Footer & "hidrptfileName")})
         browser.PostBack("", New Dictionary(Of String, String) From {{Footer & "imgDelete.x", "1"}, {Footer & "imgDelete.y", "1"}})
         Assert.DoesNotContain(stored, browser.Html)
     End Sub

@@ -79,6 +79,8 @@ Public Class InsuranceJobsTests
         Assert.Equal({"P1301", "POL-1301"}, {browser.Fields()("grdInsurance$ctl02$hidInsSlno"), browser.Fields()("grdInsurance$ctl02$hidPolicyNo")})
         browser.PostBack("btnBindInsurance")
         Assert.Contains("<td>GOLD PLAN</td><td>POL-1301</td><td>GENERAL SCHEME</td><td>31/12/2030</td>", browser.Html)
+        browser.PostBack("btnBindInsurance", Values("txtPatientID", "101301"))
+        Assert.Contains("<td>GOLD PLAN</td><td>POL-1301</td>", browser.Html)
         browser = Open("R")
         browser.PostBack("btnLoadInsTemp", Values("txtPatientID", Layla, "hidInsCode", "P1301"))
         Assert.Equal({"1", "POL-1301", "GENERAL SCHEME"}, {"hidInsurance", "txtPolicyNo", "txtScheme"}.Select(Function(f) browser.Fields()(f)))
@@ -184,7 +186,7 @@ Public Class InsuranceJobsTests
     Public Sub NewPolicyIsAcceptedOnlyWhenTodayFallsWithinItsDates()
         Dim browser = NewInsuredRegistration()
         For Each dates In {({Day(-730), Day(-1), "Policy is not covered"}), ({Day(1), Day(730), "Policy is not covered"}), ({"32/01/2025", Day(365), "Invalid from date"}),
-                           ({Day(-365), "31/02/2030", "Invalid to date"}), ({Day(0), Day(1), ""})}
+                           ({Day(-365), "31/02/2030", "Invalid to date"}), ({Day(-365), Day(0), ""}), ({Day(0), Day(1), ""})}
             browser.PostBack("btnreg", Values("txtInsuValidFrom", dates(0), "txtInsuValidTo", dates(1)))
             Assert.Equal(dates(2), Messages(browser))
         Next

@@ -35,6 +35,12 @@ Public Class OpenPageTests
             Assert.Equal("1", form("hfSessionCode"))
             Assert.Equal("MORNING", form("RptRegistration$ctl01$txtSession"))
         Next
+        ' Booking 2's consultation was paid online: its doctor's row charges the other fees only.
+        browser.Request(Site.Page & "?From=Appm&Bkslno=2&MhCode=1&DoCode=1&Type=R")
+        browser.PostBack("btDoctor")
+        Dim row = browser.Fields()
+        Assert.Equal("0.00", row("RptRegistration$ctl01$txtConsultFee"))
+        Assert.Equal(Val(row("RptRegistration$ctl01$txtAdvFee")) + Val(row("RptRegistration$ctl01$txtSpecialFee")), Val(row("RptRegistration$ctl01$txtAmount")))
     End Sub
 
     <Fact>

@@ -72,6 +72,15 @@ Public Class RegistrationJobsTests
         Dim found = Search(browser.Fields()("txtPatientID")).Fields()
         Assert.Equal({typed, "AHMED", "M", "01/02/1990", "AL BARSHA", "0501112233"},
                      {found("txtFirstName"), found("txtSurname"), found("cmbGender"), found("txtDOB"), found("txtAddress1"), found("txtMobile")})
+        ' A registration fee left empty counts as none.
+        Dim noFee = Opened("?Type=R")
+        Choose(noFee, Huda)
+        AddRow(noFee)
+        Dim entered = Patient("NOFEE")
+        entered("txtRegRenewalAmt") = ""
+        noFee.PostBack("btnreg", entered)
+        noFee.PostBack("btnadvsav")
+        Assert.StartsWith("Visit saved.", Messages(noFee))
     End Sub
 
     <Fact>

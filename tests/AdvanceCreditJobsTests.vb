@@ -3,7 +3,7 @@ Imports System.Text.RegularExpressions
 Imports Cylaza.Mediware.CAS.Core
 Imports Cylaza.Mediware.CAS.Domain
 
-''' <summary>Jobs J14-J17 and J19 over HTTP (advance booking, patient advance, credit limits, department visit limits, cross
+''' <summary>Jobs over HTTP (advance booking, patient advance, credit limits, department visit limits, cross
 ''' consultation), then the rules they rest on. Patients with bookings, advances or past visits, which the page does not
 ''' make, are written to the site's database first (tests/App.config); the credit limits are the seed rows of
 ''' db/seed/70_advance_credit.sql (customer 3 of organisation 2, patients OP800001 and OP800002).</summary>
@@ -63,7 +63,7 @@ Public Class AdvanceCreditJobsTests
     End Function
 
     <Fact>
-    Public Sub J14_BookedVisitIsSavedWithItsAdvanceBookingFeeAndTheBookingIsNotTakenTwice()
+    Public Sub BookedVisitIsSavedWithItsAdvanceBookingFeeAndTheBookingIsNotTakenTwice()
         Dim ptNo = NewPatient(Booking)
         Dim browser = Opened("V")
         Post(browser, "btPatientSearch", "txtPatientID", ptNo)
@@ -83,7 +83,7 @@ Public Class AdvanceCreditJobsTests
     End Sub
 
     <Fact>
-    Public Sub J15_AdvanceIsTakenForPartOfTheFeesTheRestByCardWithSwipeMachineAndBankAndTheBalanceFollows()
+    Public Sub AdvanceIsTakenForPartOfTheFeesTheRestByCardWithSwipeMachineAndBankAndTheBalanceFollows()
         Dim ptNo = NewPatient(Booking, Advance)
         Dim browser = Opened("V")
         Post(browser, "btPatientSearch", "txtPatientID", ptNo)
@@ -113,7 +113,7 @@ Public Class AdvanceCreditJobsTests
     End Sub
 
     <Fact>
-    Public Sub J16_LimitsOfTheOrganisationCustomerAndOfThePatientAreShownAndAVisitPastThemIsRefused()
+    Public Sub LimitsOfTheOrganisationCustomerAndOfThePatientAreShownAndAVisitPastThemIsRefused()
         Dim browser = Opened("V")
         Dim form = Post(browser, "btPatientSearch", "txtPatientID", "OP800001")
         Assert.Equal({"3", "DESERT LOGISTICS LLC", "R"}, {form("hidCustCode"), form("txtCustomer"), form("cmbPaymentType")})
@@ -134,7 +134,7 @@ Public Class AdvanceCreditJobsTests
     End Sub
 
     <Fact>
-    Public Sub J17_DepartmentRowsWithMaximumVisitsAreCheckedAddedRemovedAndRequiredBySave()
+    Public Sub DepartmentRowsWithMaximumVisitsAreCheckedAddedRemovedAndRequiredBySave()
         Dim browser = Opened("R")
         Assert.Equal("Y", Post(browser, "btnPolicyDetails", "hidInsurance", "1", "hidTPACode", "1", "hidPolicy", "1")("hdnValidatemaxlimit"))
         Assert.Equal("C", Post(browser, "ddlOpPayMode", "ddlOpPayMode", "C")("cmbPaymentType"))
@@ -157,7 +157,7 @@ Public Class AdvanceCreditJobsTests
     End Sub
 
     <Fact>
-    Public Sub J19_CrossConsultationIsCancelled()
+    Public Sub CrossConsultationIsCancelled()
         Dim ptNo = NewPatient("insert into opvisit (vsc_slno, vsc_slnouniq, mh_code, pt_no, do_code, cs_code, dp_code, vsd_date, vsn_token) values (@p0, @p0, '1', @p0, '1', '1', '1', localtimestamp - interval '1 day', 1)")
         Dim browser = Opened("V")
         Post(browser, "btPatientSearch", "txtPatientID", ptNo)

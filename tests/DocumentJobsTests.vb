@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text.RegularExpressions
 Imports System.Web
 
-''' <summary>Jobs J20-J22 over HTTP: attached documents, the Emirates ID card reader's file, kiosk registrations (seed row
+''' <summary>Jobs over HTTP: attached documents, the Emirates ID card reader's file, kiosk registrations (seed row
 ''' K0001, ARJUN MENON), and the rules they rest on.</summary>
 Public Class DocumentJobsTests
 
@@ -37,7 +37,7 @@ Public Class DocumentJobsTests
     End Sub
 
     <Fact>
-    Public Sub J20_DocumentIsStoredOnTheFtpServerListedOpenedAndRemoved()
+    Public Sub DocumentIsStoredOnTheFtpServerListedOpenedAndRemoved()
         Dim browser = Site.SignedIn()
         browser.Request(Site.Page & "?Type=R")
         Dim form = browser.Fields()
@@ -60,7 +60,7 @@ Public Class DocumentJobsTests
     End Sub
 
     <Fact>
-    Public Sub J21_CardReaderFileFillsTheFormAndTheCardImageBecomesThePhoto()
+    Public Sub CardReaderFileFillsTheFormAndTheCardImageBecomesThePhoto()
         Dim name = Guid.NewGuid().ToString("N")
         File.Copy(Repo("stubs/EID_sample.xml"), Repo("web/Documents/Temp/EID_" & name & ".xml"))
         Dim browser = Site.SignedIn()
@@ -76,7 +76,7 @@ Public Class DocumentJobsTests
     End Sub
 
     <Fact>
-    Public Sub J22_KioskPatientIsListedTakenIntoTheFormAndRegistered()
+    Public Sub KioskPatientIsListedTakenIntoTheFormAndRegistered()
         Dim browser = Site.SignedIn()
         browser.Request(Site.Page & "?Type=R")
         Dim list = Method(browser, "GetKIOSKRegisteredPatients", "{""paramData"":{""Searchdate"":"""",""AppBookSlno"":"""",""RegDate"":"""",""patName"":""""}}")

@@ -1,7 +1,7 @@
 Imports System.Text
 Imports System.Text.RegularExpressions
 
-''' <summary>Jobs J10-J13 over HTTP: patient and payment type and page options, insurance entry, the eligibility check (stand-in
+''' <summary>Jobs over HTTP: patient and payment type and page options, insurance entry, the eligibility check (stand-in
 ''' members CARD-1001 eligible, CARD-1002 expired, payer PAYER01), schemes; then the co-pay split and policy validity rules.
 ''' LAYLA MANSOOR (OP101301, db/seed/40_insurance.sql) holds GOLD PLAN policy P1301: co-pay 10%, deductible 50, valid to 2030.</summary>
 Public Class InsuranceJobsTests
@@ -46,7 +46,7 @@ Public Class InsuranceJobsTests
     End Function
 
     <Fact>
-    Public Sub J10_PatientTypePaymentTypeAndOptionsSetWhatTheirHandlersSet()
+    Public Sub PatientTypePaymentTypeAndOptionsSetWhatTheirHandlersSet()
         Dim browser = Open("R")
         browser.PostBack("cmbPatientType", Values("cmbPatientType", "S"))
         Assert.Equal("20.00", browser.Fields()("hiddisclimit"))
@@ -73,7 +73,7 @@ Public Class InsuranceJobsTests
     End Sub
 
     <Fact>
-    Public Sub J11_InsuranceEntryListsLoadsAndPricesThePolicyAndAttachesTheCard()
+    Public Sub InsuranceEntryListsLoadsAndPricesThePolicyAndAttachesTheCard()
         Dim browser = Open("V")
         browser.PostBack("btbindinsurancegrid", Values("txtPatientID", Layla, "hfPatientID", Layla))
         Assert.Equal({"P1301", "POL-1301"}, {browser.Fields()("grdInsurance$ctl02$hidInsSlno"), browser.Fields()("grdInsurance$ctl02$hidPolicyNo")})
@@ -109,7 +109,7 @@ Public Class InsuranceJobsTests
     End Sub
 
     <Fact>
-    Public Sub J12_EligibilityCheckShowsAnEligibleMemberAndOneWhosePolicyHasLapsed()
+    Public Sub EligibilityCheckShowsAnEligibleMemberAndOneWhosePolicyHasLapsed()
         Dim browser = Open("R")
         AddDoctor(browser)
         browser.PostBack("btnOnline_Validate", Values("hidInsurance", "1", "txtEmiratesID", "784-1985-1234567-1", "txtFirstName", "AHMED", "txtMidname", "ALI",
@@ -125,7 +125,7 @@ Public Class InsuranceJobsTests
     End Sub
 
     <Fact>
-    Public Sub J13_SchemeDoctorAndSchemeConsultationPriceTheVisitUnderTheScheme()
+    Public Sub SchemeDoctorAndSchemeConsultationPriceTheVisitUnderTheScheme()
         Dim browser = Open("V")
         browser.PostBack("btnSchemeDoctor", Values("txtPatientID", Layla, "hfPatientID", Layla, "hdnschemecode", "1", "txtschemval", "GENERAL SCHEME"))
         Assert.Equal({"1", "300", "30.00", "370.00"}, {"hidDoCode", "hidConsultFee", "hidDisAmt", "hidAmount"}.Select(Function(f) browser.Fields()(Item & f)))
@@ -160,10 +160,10 @@ Public Class InsuranceJobsTests
         Assert.Equal("78.75", visit.Fields()("txtcashPOP"))
     End Sub
 
-    ''' <summary>J5 of an insured visit on P1301: the receipt leaves her the share btnreg showed (78.75), the insurer the rest of its net on credit;
+    ''' <summary>The visit saved for an insured patient on P1301: the receipt leaves her the share btnreg showed (78.75), the insurer the rest of its net on credit;
     ''' reopened from the receipt and from the visit, the page selects the policy again. The visit is cancelled before the checks.</summary>
     <Fact>
-    Public Sub J5_InsuredVisitIsSavedWithItsPolicyAndThePatientsShare()
+    Public Sub InsuredVisitIsSavedWithItsPolicyAndThePatientsShare()
         Dim browser = Open("V")
         browser.PostBack("btPatientSearch", Values("txtPatientID", Layla, "hfPatientID", Layla))
         browser.PostBack("btnreg", Values("chkInsurance", "on", "cmbPaymentType", "O", "grdInsurance$ctl02$chkSelect", "on", "hfInsuranceNo", "P1301"))

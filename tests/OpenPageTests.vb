@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 Imports Cylaza.Mediware.CAS.Domain
 
-''' <summary>J1, J2: opening the page for a new registration and from a booking, and the rules they rest on.</summary>
+''' <summary>Opening the page for a new registration and from a booking, and the rules they rest on.</summary>
 Public Class OpenPageTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>Jobs J23-J24 over HTTP: services and procedure requisitions, tokens, visit key, discharge and edit rights
+''' <summary>Jobs over HTTP: services and procedure requisitions, tokens, visit key, discharge and edit rights
 ''' (seed rows of db/seed/60_page_methods.sql: OMAR HASSAN OP900001 and LINA HASSAN OP900002).</summary>
 Public Class PageMethodJobsTests
 
@@ -28,7 +28,7 @@ Public Class PageMethodJobsTests
     End Function
 
     <Fact>
-    Public Sub J23_ServicePatientIsLoadedAndProceduresAndPendingVisitsAreListed()
+    Public Sub ServicePatientIsLoadedAndProceduresAndPendingVisitsAreListed()
         Dim browser = Site.SignedIn()
         Assert.Contains("value ='OP900001'", Method(browser, "LoadService", """srvDesc"":""SV-7001"",""blCheck"":""N"""))
         browser.Request(Site.Page & "?Type=V")
@@ -42,7 +42,7 @@ Public Class PageMethodJobsTests
     End Sub
 
     <Fact>
-    Public Sub J24_TokensVisitKeyDischargeAndEditRightsAnswer()
+    Public Sub TokensVisitKeyDischargeAndEditRightsAnswer()
         Dim browser = Site.SignedIn()
         browser.Request(Site.Page)
         Assert.Contains("chktoken_4'", Method(browser, "GetPriorityTokenList", """doCode"":""1"",""csCode"":""1"",""hoCode"":""1"",""vsdDate"":""10/04/2024"""))

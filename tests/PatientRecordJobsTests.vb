@@ -1,7 +1,7 @@
 Imports System.Text.RegularExpressions
 Imports Cylaza.Mediware.CAS.Domain
 
-''' <summary>Jobs J7, J8, J9, J18 and J25 over HTTP (seed rows of db/seed/65_patient_records.sql: OP900101 registered in
+''' <summary>Revisit, update, cancel, linked patients and photo refresh over HTTP (seed rows of db/seed/65_patient_records.sql: OP900101 registered in
 ''' 2024, OP900102 ten days ago with a photo, OP900103 for updates, OP900104-OP900107 with visits that cannot be cancelled),
 ''' then the renewal and cancel rules they rest on.</summary>
 Public Class PatientRecordJobsTests
@@ -38,7 +38,7 @@ Public Class PatientRecordJobsTests
     End Function
 
     <Fact>
-    Public Sub J7_RevisitOfALapsedRegistrationChargesTheRenewalAndShowsTheLastVisit()
+    Public Sub RevisitOfALapsedRegistrationChargesTheRenewalAndShowsTheLastVisit()
         Dim browser = Revisit("OP900101")
         Assert.Equal("50.00", browser.Fields()("txtRegRenewalAmt"))
         AddDoctor(browser)
@@ -53,7 +53,7 @@ Public Class PatientRecordJobsTests
     End Sub
 
     <Fact>
-    Public Sub J8_ChangedAddressAndPhoneAreStoredAndShownOnReload()
+    Public Sub ChangedAddressAndPhoneAreStoredAndShownOnReload()
         Dim browser = Site.SignedIn()
         browser.Request(Site.Page & "?from=Patientsearch&ptno=OP900103")
         Dim address = "VILLA " & DateTime.Now.Ticks Mod 100000, phone = "05" & (DateTime.Now.Ticks Mod 100000000).ToString("00000000")
@@ -68,7 +68,7 @@ Public Class PatientRecordJobsTests
     End Sub
 
     <Fact>
-    Public Sub J9_SavedVisitIsCancelledOnce()
+    Public Sub SavedVisitIsCancelledOnce()
         Dim browser = Revisit("OP900102")
         AddDoctor(browser)
         Save(browser)
@@ -97,7 +97,7 @@ Public Class PatientRecordJobsTests
     End Sub
 
     <Fact>
-    Public Sub J18_LinkedPatientsAreListedAndOneIsLoaded()
+    Public Sub LinkedPatientsAreListedAndOneIsLoaded()
         Dim browser = Revisit("OP900101")
         Assert.Matches("value=""OP900102"" />\s*</td>\s*<td[^>]*>\s*LEILA SAAD\s*</td>", browser.Html)
         Assert.Matches(">\s*SPOUSE\s*</td>", browser.Html)
@@ -107,7 +107,7 @@ Public Class PatientRecordJobsTests
     End Sub
 
     <Fact>
-    Public Sub J25_PhotoRefreshShowsTheStoredPhotoOrThePlaceholder()
+    Public Sub PhotoRefreshShowsTheStoredPhotoOrThePlaceholder()
         Dim browser = Site.SignedIn()
         browser.Request(Site.Page & "?Type=V")
         browser.PostBack("btnCloseImgUpload", Values("txtPatientID", "OP900102"))

@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>Jobs J3-J6 over HTTP (seed rows of db/seed/36_registration_jobs.sql: patient OP360001, Dr. Huda Kareem (36,
+''' <summary>Patient search, registration, visit save and doctor choice over HTTP (seed rows of db/seed/36_registration_jobs.sql: patient OP360001, Dr. Huda Kareem (36,
 ''' fee 200, 5% tax) and Dr. Yusuf Nair (37, fee 150, no tax, on leave), both in the all-day session 36), then the
 ''' patient number, token, fee and tax, and duplicate-visit rules they rest on.</summary>
 Public Class RegistrationJobsTests
@@ -55,7 +55,7 @@ Public Class RegistrationJobsTests
     End Function
 
     <Fact>
-    Public Sub J3_TypedNumberLoadsThePatientAndAnUnknownOneIsReported()
+    Public Sub TypedNumberLoadsThePatientAndAnUnknownOneIsReported()
         Dim found = Search("360001").Fields()
         Assert.Equal({"OP360001", "SALMA", "RASHID", "F", "01/12/1988", "0503600001"},
                      {found("txtPatientID"), found("txtFirstName"), found("txtSurname"), found("cmbGender"), found("txtDOB"), found("txtMobile")})
@@ -65,7 +65,7 @@ Public Class RegistrationJobsTests
     End Sub
 
     <Fact>
-    Public Sub J4_NewPatientIsSavedAndFoundUnderItsNumber()
+    Public Sub NewPatientIsSavedAndFoundUnderItsNumber()
         Dim browser = Register("AMAL")
         Assert.Matches("^Visit saved\. Receipt No: OPR\d+, amount 105\.00$", Messages(browser))
         Dim typed = browser.Fields()("txtFirstName")
@@ -84,7 +84,7 @@ Public Class RegistrationJobsTests
     End Sub
 
     <Fact>
-    Public Sub J4_RegistrationWithoutFirstNameOrGenderIsRefusedAndNothingSaved()
+    Public Sub RegistrationWithoutFirstNameOrGenderIsRefusedAndNothingSaved()
         Dim browser = Opened("?Type=R")
         browser.PostBack("btnreg", Patient(""))
         Assert.Equal("Please enter the first name.", Messages(browser))
@@ -99,7 +99,7 @@ Public Class RegistrationJobsTests
     End Sub
 
     <Fact>
-    Public Sub J5_VisitIsSavedWithItsTokenFeesAndReceipt()
+    Public Sub VisitIsSavedWithItsTokenFeesAndReceipt()
         Dim browser = Opened("?Type=R")
         Choose(browser, Huda)
         Dim token = browser.Fields()(Footer(browser) & "txtTimeOrToken")
@@ -114,7 +114,7 @@ Public Class RegistrationJobsTests
     End Sub
 
     <Fact>
-    Public Sub J6_ChosenDoctorFillsARowAndRemovingItTakesItsFeesOffTheTotals()
+    Public Sub ChosenDoctorFillsARowAndRemovingItTakesItsFeesOffTheTotals()
         Dim browser = Opened("?Type=R")
         Choose(browser, Huda)
         Dim f = browser.Fields()

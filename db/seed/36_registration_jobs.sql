@@ -1,4 +1,4 @@
--- Registration jobs (J3-J6): a patient to look up, a doctor with an all-day session (5% tax, no special fee), one on
+-- Registration jobs: a patient to look up, a doctor with an all-day session (5% tax, no special fee), one on
 -- leave, and one whose every token of the session draws her special fee; visit numbers go on after the seeded visits 1-3.
 INSERT INTO patient (pt_no, mh_code, ptd_date, ptd_renw, salutationcode, firstname, ptlastname, ptc_ptname, ptc_sex, ptd_dob, ptc_mobile, ptc_loadd1,
   ptc_nationality, nationalcode, pt_code, ptc_type, ptc_pttype, foreigner, ptc_patient, ptc_ent)

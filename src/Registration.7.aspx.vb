@@ -183,40 +183,40 @@ Partial Public Class Registration
                     End If
                     If doCodes.Count = 0 Then doCodes.Add(cReceipt.Do_Code)
                     For Each doCode As String In doCodes
-                    Dim dtbills As New DataTable
-                    Dim BillsBll As New OPVisitCloseBLL
-                    dtbills = BillsBll.GetOPBills(cReceipt.Vsc_SlNo, doCode, "Reg")
-                    If dtbills.Rows.Count > 0 Then
-                        If hfmenu.Value = "V" Then
-                            RunScript("ShowError('Warning','Cannot cancel the visit," & dtbills.Rows(0)("'OPBILLS'").ToString & " not yet collected');", False)
-                        Else
-                            RunScript("ShowError('Warning','Cannot cancel the registration," & dtbills.Rows(0)("'OPBILLS'").ToString & " not yet collected');", False)
-                        End If
-                        txtPatientID.Focus()
-                        Return
-                    End If
-                    Dim bbllcare As New CareDeskBLL
-                    Dim dtstatus As New DataTable
-                    dtstatus = bbllcare.GetVisitStatus(cReceipt.Vsc_SlNo, doCode)
-                    If dtstatus.Rows.Count > 0 Then
-                        If dtstatus.Rows(0)("vsc_status") <> "P" Then
-                            Select Case dtstatus.Rows(0)("vsc_status")
-                                Case "A"
-                                    _genfun.RunScript(Me, "ShowError('Warning','Cancellation is not possible,Pre consultation process is already started');", False)
-                                Case "S"
-
-                                    _genfun.RunScript(Me, "ShowError('Warning','Cancellation is not possible,Consultation is already started');", False)
-                                Case "C"
-                                    _genfun.RunScript(Me, "ShowError('Warning','Cancellation is not possible,Consultation is already completed');", False)
-                                Case Else
-                                    _genfun.RunScript(Me, "ShowError('Warning','Cancellation is not possible,Consultation is already completed');", False)
-                            End Select
-
-
+                        Dim dtbills As New DataTable
+                        Dim BillsBll As New OPVisitCloseBLL
+                        dtbills = BillsBll.GetOPBills(cReceipt.Vsc_SlNo, doCode, "Reg")
+                        If dtbills.Rows.Count > 0 Then
+                            If hfmenu.Value = "V" Then
+                                RunScript("ShowError('Warning','Cannot cancel the visit," & dtbills.Rows(0)("'OPBILLS'").ToString & " not yet collected');", False)
+                            Else
+                                RunScript("ShowError('Warning','Cannot cancel the registration," & dtbills.Rows(0)("'OPBILLS'").ToString & " not yet collected');", False)
+                            End If
+                            txtPatientID.Focus()
                             Return
-
                         End If
-                    End If
+                        Dim bbllcare As New CareDeskBLL
+                        Dim dtstatus As New DataTable
+                        dtstatus = bbllcare.GetVisitStatus(cReceipt.Vsc_SlNo, doCode)
+                        If dtstatus.Rows.Count > 0 Then
+                            If dtstatus.Rows(0)("vsc_status") <> "P" Then
+                                Select Case dtstatus.Rows(0)("vsc_status")
+                                    Case "A"
+                                        _genfun.RunScript(Me, "ShowError('Warning','Cancellation is not possible,Pre consultation process is already started');", False)
+                                    Case "S"
+
+                                        _genfun.RunScript(Me, "ShowError('Warning','Cancellation is not possible,Consultation is already started');", False)
+                                    Case "C"
+                                        _genfun.RunScript(Me, "ShowError('Warning','Cancellation is not possible,Consultation is already completed');", False)
+                                    Case Else
+                                        _genfun.RunScript(Me, "ShowError('Warning','Cancellation is not possible,Consultation is already completed');", False)
+                                End Select
+
+
+                                Return
+
+                            End If
+                        End If
                     Next
 
                     logDto.APC_DOCNO = txtPatientID.Value

@@ -67,14 +67,14 @@ Partial Class Registration
                             ' of the rebuild. The footer label normally holds Items.Count + 1,
                             ' which rows numbered 1..n by these rebuilds never carry. Kept rows
                             ' are renumbered from 1 in grid order.
-                            If CType(CType(rptdocuments.Controls(rptdocuments.Controls.Count - 1).Controls(0).FindControl("lblfootslno"), HtmlGenericControl), HtmlGenericControl).InnerHtml <>
+                            If CType(rptdocuments.Controls(rptdocuments.Controls.Count - 1).Controls(0).FindControl("lblfootslno"), HtmlGenericControl).InnerHtml <>
                                 CType(rptdocuments.Items(k).FindControl("hidslno"), HtmlInputHidden).Value Then
                                 newdr("Slno") = slno
-                                newdr("cardID") = CType(CType(.Items(k).FindControl("txtCardIdItem"), HtmlInputText), HtmlInputText).Value
-                                newdr("cardType") = CType(CType(.Items(k).FindControl("hidcardType"), HtmlInputHidden), HtmlInputHidden).Value
-                                newdr("cardTypecode") = CType(CType(.Items(k).FindControl("hidcardTypecode"), HtmlInputHidden), HtmlInputHidden).Value
-                                newdr("fileName") = CType(CType(.Items(k).FindControl("hidrptfileName"), HtmlInputHidden), HtmlInputHidden).Value
-                                newdr("Edit") = CType(CType(.Items(k).FindControl("hidEdit"), HtmlInputHidden), HtmlInputHidden).Value
+                                newdr("cardID") = CType(.Items(k).FindControl("txtCardIdItem"), HtmlInputText).Value
+                                newdr("cardType") = CType(.Items(k).FindControl("hidcardType"), HtmlInputHidden).Value
+                                newdr("cardTypecode") = CType(.Items(k).FindControl("hidcardTypecode"), HtmlInputHidden).Value
+                                newdr("fileName") = CType(.Items(k).FindControl("hidrptfileName"), HtmlInputHidden).Value
+                                newdr("Edit") = CType(.Items(k).FindControl("hidEdit"), HtmlInputHidden).Value
                                 IDproofTable.Rows.Add(newdr)
                                 slno = slno + 1
                             End If
@@ -242,10 +242,10 @@ Partial Class Registration
                             If e.CommandArgument <> CType(.Items(k).FindControl("hidslno"), HtmlInputHidden).Value Then
                                 newdr = IDproofTable.NewRow()
                                 newdr("Slno") = slno
-                                newdr("cardID") = CType(CType(.Items(k).FindControl("txtCardIdItem"), HtmlInputText), HtmlInputText).Value
-                                newdr("cardType") = CType(CType(.Items(k).FindControl("hidcardType"), HtmlInputHidden), HtmlInputHidden).Value
-                                newdr("cardTypecode") = CType(CType(.Items(k).FindControl("hidcardTypecode"), HtmlInputHidden), HtmlInputHidden).Value
-                                newdr("fileName") = CType(CType(.Items(k).FindControl("hidrptfileName"), HtmlInputHidden), HtmlInputHidden).Value
+                                newdr("cardID") = CType(.Items(k).FindControl("txtCardIdItem"), HtmlInputText).Value
+                                newdr("cardType") = CType(.Items(k).FindControl("hidcardType"), HtmlInputHidden).Value
+                                newdr("cardTypecode") = CType(.Items(k).FindControl("hidcardTypecode"), HtmlInputHidden).Value
+                                newdr("fileName") = CType(.Items(k).FindControl("hidrptfileName"), HtmlInputHidden).Value
                                 ' Rebuilt rows lose any pending edit mark.
                                 newdr("Edit") = ""
                                 IDproofTable.Rows.Add(newdr)

@@ -130,7 +130,7 @@ Partial Class Registration
 
             ' Result "0" means the service answered, and Status then decides eligibility. Any
             ' other Result with an empty Exception changes nothing after the cleared labels, and
-            ' hidOnlineValidation keeps its earlier value.
+            ' hidOnlineValidation is set to 0.
             If vresult.Result = "0" Then
                 If vresult.Status = "Eligible" Then
                     If InsuranceDesc = "NEXTCARE" Then
@@ -168,13 +168,12 @@ Partial Class Registration
                     Dim midname = txtMidname.Value.Trim.ToUpper
                     Dim surname = txtSurname.Value.Trim.ToUpper
                     Dim fullname As String = ""
-                    ' The entered parts are joined with single spaces, so an empty middle name
-                    ' leaves two spaces: "JOHN", "", "SMITH" gives "JOHN  SMITH", which does not
-                    ' equal "JOHN SMITH". The comparison is exact and case-sensitive, and only the
-                    ' entered side is upper-cased.
-                    fullname = firstname.Trim & " " & midname.Trim & " " & surname.Trim
+                    ' The entered parts are joined with single spaces, an empty middle name
+                    ' adding none: "JOHN", "", "SMITH" gives "JOHN SMITH". Both sides are
+                    ' compared upper-cased.
+                    fullname = (firstname.Trim & " " & midname.Trim).Trim & " " & surname.Trim
 
-                    If fullname.Trim <> vresult.BeneficiaryName.Trim Then
+                    If fullname.Trim <> vresult.BeneficiaryName.Trim.ToUpper Then
                         lblStatus_Online_Ptname.Text = "Invalid Name"
                         lblStatus_Online_Ptname.CssClass = "Errtxt"
                         imgErrOnline_Ptname.Visible = True
@@ -266,6 +265,8 @@ Partial Class Registration
                     _genfun.RunScript(Me, "SetValidationDetails();$('#btnOnline_PolicyValidation').button('disable');", True)
                 End If
 
+            Else
+                hidOnlineValidation.Value = 0
             End If
         Catch ex As Exception
             lblOnline_Error.Text = "Server Application Unavailable"

@@ -332,9 +332,9 @@ Partial Class Registration
                 dtnew = _doctorBL.GetDoctorFee(txtPatientID.Value, docode, vsc_sl_no, billDate, hdnschemecode.Value, cmbPatientType.SelectedValue, hfmhcode.Value, cmbChartFor.SelectedValue, If(Me.chkcrosscnsltn.Checked, "Y", "N"))
                 ' ConsultFee holds comma-separated parts. Part 0 is the fee, 1 the discount
                 ' percent, 2 goes to hidactfeedslno, 4 the renewed flag, 5 the PD code and 6 the
-                ' fee kind. With no row, or fewer than seven parts, this or a later line throws,
-                ' the catch runs and the visit row is never added.
-                prevconsultfeesplit = dtnew.Rows(0)("ConsultFee").Split(",")
+                ' fee kind. With no row every part is blank, so the fee and discount become 0.
+                ' Fewer than seven parts throw, the catch runs and the visit row is never added.
+                prevconsultfeesplit = If(dtnew.Rows.Count > 0, dtnew.Rows(0)("ConsultFee").ToString(), ",,,,,,").Split(",")
                 If prevconsultfeesplit(0) = "" Then
                     prevconsultfeesplit(0) = "0"
                 End If

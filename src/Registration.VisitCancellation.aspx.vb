@@ -59,7 +59,7 @@ Partial Public Class Registration
             cReceipt.Rpc_userRemark = Session("UserCode").ToString
             _genfun.ConvertToDate(txtRegDate.Value, billDate, "dd/MM/yyyy")
             cReceipt.Rpd_Date = billDate & " " & TimeOfDay.ToString("hh:mm:ss tt")
-            If hidPatientEditing.Value <> "Y" Then
+            If New MenuBLL().GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "OP", "S", "").Select("CMENU_UNIQUEID = 'ALLOW_PATIENT_EDITING'").Length = 0 Then
                 _genfun.RunScript(Me, "ShowError('Warning','User does not have the rights to edit patient');", False)
                 txtPatientID.Focus()
                 Return

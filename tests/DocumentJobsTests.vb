@@ -9,7 +9,7 @@ Public Class DocumentJobsTests
     Private Const Footer As String = "rptdocuments$ctl01$"
 
     ''' <summary>A path of this repository (the tests run from tests/bin/&lt;configuration&gt;/&lt;framework&gt;/).</summary>
-    Private Shared Function Repo(ByVal path As String) As String
+    Friend Shared Function Repo(ByVal path As String) As String
         Return IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../..", path))
     End Function
 

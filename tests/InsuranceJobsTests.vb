@@ -93,6 +93,9 @@ Public Class InsuranceJobsTests
         Dim policy = Site.SignedIn()
         policy.Request(Site.Page & "/Validation_Policydetails", "{""paramData"":{""inCode"":""1"",""payId"":""PAYER01""}}", "application/json")
         Assert.Contains("""Pocname"":""GOLD PLAN"",""Pocode"":""1"",""Sccdesc"":""GENERAL SCHEME"",""Sccode"":""1""", policy.Html)
+        ' The patient has no folder on the FTP server yet: the card's folder is made with it.
+        Dim cards = DocumentJobsTests.Repo(".run/ftp/PatientDocs/" & Layla)
+        If IO.Directory.Exists(cards) Then IO.Directory.Delete(cards, True)
         Dim boundary = "----card" & Guid.NewGuid().ToString("N"), form As New StringBuilder
         Dim fields = browser.Fields()
         fields("__EVENTTARGET") = "btAdd"
@@ -102,6 +105,7 @@ Public Class InsuranceJobsTests
         form.Append("--" & boundary & vbCrLf & "Content-Disposition: form-data; name=""FileUpload1""; filename=""card.jpg""" & vbCrLf & "Content-Type: image/jpeg" & vbCrLf & vbCrLf & "JPEG" & vbCrLf & "--" & boundary & "--" & vbCrLf)
         browser.Request(Site.Page, form.ToString(), "multipart/form-data; boundary=" & boundary)
         Assert.StartsWith("card_", browser.Fields()("hdnFileName"))
+        Assert.True(IO.Directory.Exists(cards & "/PolicyCards"))
         Assert.Contains("id=""imgRemove""", browser.Html)
         browser.PostBack("", Values("imgRemove.x", "1", "imgRemove.y", "1"))
         Assert.Equal("", browser.Fields()("hdnFileName"))
@@ -116,6 +120,8 @@ Public Class InsuranceJobsTests
             "txtSurname", "HASSAN", "txtDOB", "15/03/1985", "txtPolicyNo", "CARD-1001"))
         Assert.Equal({"Eligible", "Valid Name", "Valid Policy No", "Valid Date Of Birth"}, {"lblOnline_Error", "lblStatus_Online_Ptname", "lblStatus_Online_Policyno", "lblStatus_Online_Dob"}.Select(Function(id) Label(browser, id)))
         Assert.Equal({"1", "POL-5001", "31/12/2030"}, {"hidOnlineValidation", "txtStatus_Policyno", "txtStatus_Validto"}.Select(Function(f) browser.Fields()(f)))
+        browser.PostBack("btnOnline_Validate", Values("txtFirstName", "Ahmed Ali", "txtMidname", ""))
+        Assert.Equal("Valid Name", Label(browser, "lblStatus_Online_Ptname"))
         browser.PostBack("btnOnline_PolicyValidate", Values("txtPolicyNo", "CARD-1002"))
         Assert.Equal("Not Eligible Policy POL-5002 is valid from 01/01/2022 to 31/12/2023", Label(browser, "lblOnline_Error"))
         Assert.Equal("0", browser.Fields()("hidOnlineValidation"))

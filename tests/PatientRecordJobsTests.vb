@@ -50,6 +50,15 @@ Public Class PatientRecordJobsTests
         Assert.Equal("0.00", Revisit("OP900101").Fields()("txtRegRenewalAmt"))
         Assert.Equal("Visit cancelled successfully.", CancelVisit("OP900101", receipt, visit))
         Assert.Equal("50.00", Revisit("OP900101").Fields()("txtRegRenewalAmt"))
+        ' With no fee row for the last visit's doctor, his row still comes back, at no consultation fee.
+        Dim db As New ClassDbFunctions
+        db.ExecuteNonQuery("update doctorfee set mh_code = 'none' where do_code = '1'")
+        Try
+            browser = Revisit("OP900104")
+        Finally
+            db.ExecuteNonQuery("update doctorfee set mh_code = '1' where mh_code = 'none'")
+        End Try
+        Assert.Equal({"1", "0"}, {browser.Fields()(Footer & "hidDoCode"), browser.Fields()(Footer & "hidConsultFee")})
     End Sub
 
     <Fact>
@@ -170,6 +179,8 @@ Public Class PatientRecordJobsTests
         Assert.Contains("$('#pateditbtn').hide();", clerk.Html)
         Assert.DoesNotContain("F8 &gt; Patient Editing", clerk.Html)
         clerk.PostBack("btDeletePatient", Values("hdnreason", "test"))
+        Assert.Equal("User does not have the rights to edit patient", Messages(clerk))
+        clerk.PostBack("btDeletePatient", Values("hdnreason", "test", "hidPatientEditing", "Y"))
         Assert.Equal("User does not have the rights to edit patient", Messages(clerk))
     End Sub
 

@@ -259,9 +259,10 @@ Partial Public Class Registration
             Dim response As FtpWebResponse = ex.Response
             If response IsNot Nothing AndAlso response.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
                 response.Close()
-                'a missing patient folder is created first, then the folder again.
+                'a missing patient folder is created first, then the folder again; neither retries its parent.
                 If folder_name <> patientfolder AndAlso (InStr(response.StatusDescription, "The system cannot find the path specified", CompareMethod.Binary) > 0 OrElse InStr(response.StatusDescription, "No such file or directory", CompareMethod.Binary) > 0) Then
-                    Return FolderCreate(patientfolder, userName, pass, ftpPath, patientfolder) AndAlso FolderCreate(folder_name, userName, pass, ftpPath, patientfolder)
+                    FolderCreate(patientfolder, userName, pass, ftpPath, patientfolder)
+                    Return FolderCreate(folder_name, userName, pass, ftpPath, folder_name)
                 End If
                 Return True
                 'return true, directory may already exist. Not a problem.

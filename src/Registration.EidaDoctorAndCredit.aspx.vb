@@ -39,9 +39,9 @@ Partial Class Registration
 
             If Res IsNot Nothing Then Res.Close()
             If Res IsNot Nothing AndAlso Res.StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable Then
-                If InStr(Res.StatusDescription, "The system cannot find the path specified", CompareMethod.Binary) > 0 OrElse InStr(Res.StatusDescription, "No such file or directory", CompareMethod.Binary) > 0 Then
+                If folder_name <> patientfolder AndAlso (InStr(Res.StatusDescription, "The system cannot find the path specified", CompareMethod.Binary) > 0 OrElse InStr(Res.StatusDescription, "No such file or directory", CompareMethod.Binary) > 0) Then
                     If Me.FolderCreateID(patientfolder, userName, pass, ftpPath, patientfolder) Then
-                        If Me.FolderCreateID(folder_name, userName, pass, ftpPath, patientfolder) Then
+                        If Me.FolderCreateID(folder_name, userName, pass, ftpPath, folder_name) Then
                             Return True
                         End If
                     Else
